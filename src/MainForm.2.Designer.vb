@@ -1,0 +1,51 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ButtonCloseOther As System.Windows.Forms.Button
+    Friend WithEvents RichTextBoxOther As System.Windows.Forms.RichTextBox
+    Friend WithEvents RichTextBoxAbout As System.Windows.Forms.RichTextBox
+    Friend WithEvents RichTextBoxHelp As System.Windows.Forms.RichTextBox
+    Friend WithEvents RichTextBoxSupportedGames As System.Windows.Forms.RichTextBox
+    Friend WithEvents ButtonIgnoredRemove As System.Windows.Forms.Button
+    Friend WithEvents ListBoxIgnore As System.Windows.Forms.ListBox
+    Friend WithEvents RadioButtonSkinWinter As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonSkinAutumn As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonSkinSummer As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonSkinSpring As System.Windows.Forms.RadioButton
+    Friend WithEvents LabelSkin As System.Windows.Forms.Label
+    Friend WithEvents ComboBoxSelectionMode As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelSelectionMode As System.Windows.Forms.Label
+    Friend WithEvents LabelManagerOptions As System.Windows.Forms.Label
+    Friend WithEvents LabelSteamPath As System.Windows.Forms.Label
+    Friend WithEvents ListBoxSteamCloud As System.Windows.Forms.ListBox
+    Friend WithEvents TimerPlaySafe As System.Windows.Forms.Timer
+    Friend WithEvents License As System.Windows.Forms.PictureBox
+    Friend WithEvents LabelMailSubject As System.Windows.Forms.Label
+    Friend WithEvents RichTextboxContact As System.Windows.Forms.RichTextBox
+    Friend WithEvents ComboBoxContact As System.Windows.Forms.ComboBox
+    Friend WithEvents ButtonSendMail As System.Windows.Forms.Button
+    Friend WithEvents ComboBoxSteamFromList As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelSteamCloudFrom As System.Windows.Forms.Label
+    Friend WithEvents ComboBoxSteamID As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelSteamID As System.Windows.Forms.Label
+    Friend WithEvents ButtonSteamSaveRestore As System.Windows.Forms.Button
+    Friend WithEvents ListBoxCustomPaths As System.Windows.Forms.ListBox
+    Friend WithEvents TrackBarProgress As System.Windows.Forms.TrackBar
+    Friend WithEvents PictureBoxProgressbarBack As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBoxProgressUpper As System.Windows.Forms.PictureBox
+    Friend WithEvents LabelGameName As System.Windows.Forms.Label
+    Friend WithEvents TextBoxCustomPath As System.Windows.Forms.TextBox
+    Friend WithEvents PictureBoxCheckbox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents LabelFullPlaySafeSupport As System.Windows.Forms.Label
+    Friend WithEvents LabelHideSteamGames As System.Windows.Forms.Label
+    Friend WithEvents LabelEnableWarnings As System.Windows.Forms.Label
+    Friend WithEvents LabelAutoGetList As System.Windows.Forms.Label
+    Friend WithEvents PictureBoxCheckbox4 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBoxCheckbox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBoxCheckbox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents ButtonCustomDisable As System.Windows.Forms.Button
+    Friend WithEvents ButtonCustomEnable As System.Windows.Forms.Button
+    Friend WithEvents ButtonCustomDelete As System.Windows.Forms.Button
+    Friend WithEvents ButtonCustomAdd As System.Windows.Forms.Button
+    Friend WithEvents ButtonCustomRequest As System.Windows.Forms.Button
+End Class
