@@ -15,7 +15,7 @@ Partial Public Class MainForm
 
 #Region "GUI - Button"
 
-    Private Sub ButtonStorageGetList_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonStorageGetList_Click(sender As Object, e As EventArgs) Handles ButtonStorageGetList.Click
         ListBoxStorage.Items.Clear()
 
         Try
@@ -61,7 +61,7 @@ Partial Public Class MainForm
         'Remove Ignored Game from list
         Try
             For l = ListBoxStorage.Items.Count - 1 To 0 Step -1
-                For m = ListBoxIgnore.Items.Count - 1 To 0 Step -1
+                For m As Integer = ListBoxIgnore.Items.Count - 1 To 0 Step -1
                     ' An ignore entry hides every storage title that contains it, not just equal
                     ' titles. Exit For is needed because index l no longer refers to the same item
                     ' after RemoveAt.
@@ -81,7 +81,7 @@ Partial Public Class MainForm
         LabelListCountStorage.Text = ListBoxStorage.Items.Count
     End Sub
 
-    Private Sub ButtonRemove_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonRemove_Click(sender As Object, e As EventArgs) Handles ButtonRemove.Click
         ' Each pass removes the first selected item, and the loop ends once no selection remains.
         While (ListBoxGames.SelectedItems.Count > 0)
             ListBoxGames.Items.Remove(ListBoxGames.SelectedItem)
@@ -89,14 +89,14 @@ Partial Public Class MainForm
         LabelListCountGames.Text = ListBoxGames.Items.Count
     End Sub
 
-    Private Sub ButtonStorageRemove_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonStorageRemove_Click(sender As Object, e As EventArgs) Handles ButtonStorageRemove.Click
         While (ListBoxStorage.SelectedItems.Count > 0)
             ListBoxStorage.Items.Remove(ListBoxStorage.SelectedItem)
         End While
         LabelListCountStorage.Text = ListBoxStorage.Items.Count
     End Sub
 
-    Private Sub ButtonIgnore_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonIgnore_Click(sender As Object, e As EventArgs) Handles ButtonIgnore.Click
         ' With nothing selected this declares a zero-length array, so AddRange adds nothing. The
         ' copy is taken first because removing items drops them from SelectedItems.
         Dim Array(ListBoxGames.SelectedItems.Count - 1) As Object
@@ -109,7 +109,7 @@ Partial Public Class MainForm
         LabelListCountIgnored.Text = ListBoxIgnore.Items.Count
     End Sub
 
-    Private Sub ButtonStorageIgnore_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonStorageIgnore_Click(sender As Object, e As EventArgs) Handles ButtonStorageIgnore.Click
         Dim Array(ListBoxStorage.SelectedItems.Count - 1) As Object
         ListBoxStorage.SelectedItems.CopyTo(Array, 0)
         ListBoxIgnore.Items.AddRange(Array)
@@ -174,7 +174,7 @@ Partial Public Class MainForm
 
 #Region "GUI - Button Advanced"
 
-    Private Sub ButtonLocalRemove_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonLocalRemove_Click(sender As Object, e As EventArgs) Handles ButtonLocalRemove.Click
 
         ' DisableChanges runs before the prompt, so declining must call EnableChanges to restore
         ' the controls.
@@ -225,7 +225,7 @@ Partial Public Class MainForm
         LabelListCountGames.Text = ListBoxGames.Items.Count
     End Sub
 
-    Private Sub ButtonSave_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonSave_Click(sender As Object, e As EventArgs) Handles ButtonSave.Click
         DisableChanges()
         TrackBarProgress.Value = 0
         ' Maximum starts at the selected game count, and Save raises it for each enabled custom
@@ -318,7 +318,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub ButtonRestore_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonRestore_Click(sender As Object, e As EventArgs) Handles ButtonRestore.Click
 
         DisableChanges()
         TrackBarProgress.Value = 0
