@@ -156,7 +156,7 @@ Partial Public Class MainForm
 
 #Region "Timers"
 
-    Private Sub TimerOpenMenu_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TimerOpenMenu_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerOpenMenu.Tick
 
         ' X moves in steps of 5 and stops only on exact equality, so the start X must differ from
         ' 300 by a multiple of 5. Opening also sets Y to 5 and 55, while closing keeps Y.
@@ -172,7 +172,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub TimerCloseMenu_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TimerCloseMenu_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerCloseMenu.Tick
 
         ' X moves in steps of 5 toward exactly 50, so the start X must differ from 50 by a
         ' multiple of 5.
@@ -186,7 +186,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub TimerOpenForm_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TimerOpenForm_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerOpenForm.Tick
 
         ' From 640, 32 steps of 12 reach 1024 exactly. A start width that differs from 1024 by
         ' anything other than a multiple of 12 never matches, and the timer keeps running.
@@ -201,7 +201,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub TimerCloseForm_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TimerCloseForm_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerCloseForm.Tick
 
         If Me.Width <> 640 Then
             Me.Width = Me.Width - 12
@@ -222,7 +222,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub TimerCloseUpdater_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TimerCloseUpdater_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerCloseUpdater.Tick
         If GroupBoxUpdater.Location.Y <> 500 Then
             GroupBoxUpdater.Location = New Drawing.Point(GroupBoxUpdater.Location.X, GroupBoxUpdater.Location.Y + 1)
 

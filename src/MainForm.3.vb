@@ -44,7 +44,7 @@ Partial Public Class MainForm
             CType(sender, Button).ForeColor = Color.AliceBlue
         End If
     End Sub
-    Private Sub ButtonsOtherButtons_MouseHover(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonSteamSaveRestore.MouseHover, ButtonSteamOpenFolder.MouseHover, ButtonIgnoredRemove.MouseHover
+    Private Sub ButtonsOtherButtons_MouseHover(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonSteamSaveRestore.MouseHover, ButtonSteamOpenFolder.MouseHover, ButtonIgnoredRemove.MouseHover, ButtonGamesOpenFolder.MouseHover, ButtonStorageOpenFolder.MouseHover, ButtonStorageSwitch.MouseHover
         If Skin = "Spring" Then
             CType(sender, Button).Font = New Font(ButtonIgnoredRemove.Font, FontStyle.Bold)
             CType(sender, Button).ForeColor = Color.YellowGreen
@@ -62,7 +62,7 @@ Partial Public Class MainForm
             CType(sender, Button).ForeColor = Color.PaleTurquoise
         End If
     End Sub
-    Private Sub ButtonsOtherButtons_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonSteamSaveRestore.MouseLeave, ButtonSteamOpenFolder.MouseLeave, ButtonIgnoredRemove.MouseLeave
+    Private Sub ButtonsOtherButtons_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonSteamSaveRestore.MouseLeave, ButtonSteamOpenFolder.MouseLeave, ButtonIgnoredRemove.MouseLeave, ButtonGamesOpenFolder.MouseLeave, ButtonStorageOpenFolder.MouseLeave, ButtonStorageSwitch.MouseLeave
         If Skin = "Spring" Then
             CType(sender, Button).Font = New Font(ButtonIgnoredRemove.Font, FontStyle.Regular)
             CType(sender, Button).ForeColor = Color.LimeGreen
@@ -112,6 +112,9 @@ Partial Public Class MainForm
             End If
             If Skin = "Summer" Then
                 PictureBoxCheckbox2.Image = My.Resources.SUMMER_checkbox_1
+            End If
+            If Skin = "Autumn" Then
+                PictureBoxCheckbox2.Image = My.Resources.AUTUMN_checkbox_1
             End If
             If Skin = "Winter" Then
                 PictureBoxCheckbox2.Image = My.Resources.WINTER_checkbox_1
@@ -207,7 +210,7 @@ Partial Public Class MainForm
         Else
         End If
     End Sub
-    Private Sub PictureBoxMenu_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PictureBoxMenu_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBoxMenu.Click
         If MenuState = False And TimerCloseMenu.Enabled = False And TimerOpenMenu.Enabled = False Then
             TimerOpenMenu.Enabled = True
             MenuState = True
@@ -264,7 +267,10 @@ Partial Public Class MainForm
             Console.WriteLine("ERROR : UPDATECHECKER" + vbNewLine + ex.Message + vbNewLine + Date.Now + vbNewLine + "------------------------------")
         End Try
     End Sub
-    Private Sub ButtonDownloadUpdate_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Sub UpdateAvailable(ByVal state As Object) 'TimerCallback of UpdateChecker: one step up a call.
+        TimerUpdaterOpen()
+    End Sub
+    Private Sub ButtonDownloadUpdate_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonDownloadUpdate.Click
         ButtonDownloadUpdate.Visible = False
         ProgressBarDownload.Visible = True
         If My.Computer.FileSystem.FileExists(Application.StartupPath + "\SGMnewver.exe") Then My.Computer.FileSystem.DeleteFile(Application.StartupPath + "\SGMnewver.exe")
@@ -307,7 +313,7 @@ Partial Public Class MainForm
     End Sub
 #End Region
 #Region " Close/Open Buttons "
-    Private Sub ButtonCloseConfig_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ButtonCloseConfig_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonCloseConfig.Click
         If Me.Width = 1024 And TimerOpenForm.Enabled = False Then
             TimerCloseForm.Enabled = True
             GroupBoxConfigure.Visible = False
@@ -324,11 +330,11 @@ Partial Public Class MainForm
 #End Region
 #Region " On Menu Clicks "
 #Region " Tray Menu "
-    Private Sub OnlineToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnlineToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FTPToolStripMenuItem.Click
         FTPForm.Show()
     End Sub
 #End Region
-    Private Sub PlaySafeToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PlaySafeToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PlaySafeToolStripMenuItem.Click
         If PlaySafeState = "0" Then
             PlaySafeState = "IDLE"
             PlaySafeToolStripMenuItem.Image = My.Resources.Icon_PlaySafe_Idle

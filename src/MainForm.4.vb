@@ -33,7 +33,7 @@ Partial Public Class MainForm
     End Sub
 
     'CONFIGURATION---------------------------------------------------------------------------------------------------------------
-    Private Sub ConfigureToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ConfigureToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ConfigureToolStripMenuItem.Click
         If TimerCloseForm.Enabled = True Then Exit Sub
         TimerOpenForm.Enabled = True
         GroupBoxConfigure.Visible = True
@@ -42,7 +42,7 @@ Partial Public Class MainForm
     End Sub
 
     'INFORMATION---------------------------------------------------------------------------------------------------------------
-    Private Sub AboutToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub AboutToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles AboutToolStripMenuItem.Click
         If TimerCloseForm.Enabled = True Then Exit Sub
         TimerOpenForm.Enabled = True
         GroupBoxConfigure.Visible = False
@@ -58,7 +58,7 @@ Partial Public Class MainForm
         Exit Sub
     End Sub
 
-    Private Sub HelpToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub HelpToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles HelpToolStripMenuItem.Click
         If TimerCloseForm.Enabled = True Then Exit Sub
         TimerOpenForm.Enabled = True
         GroupBoxConfigure.Visible = False
@@ -74,7 +74,7 @@ Partial Public Class MainForm
         Exit Sub
     End Sub
 
-    Private Sub ContactToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ContactToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ContactToolStripMenuItem.Click
         If TimerCloseForm.Enabled = True Then Exit Sub
         TimerOpenForm.Enabled = True
         GroupBoxConfigure.Visible = False
@@ -89,7 +89,7 @@ Partial Public Class MainForm
         Exit Sub
     End Sub
 
-    Private Sub SupportedGamesToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub SupportedGamesToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SupportedGamesToolStripMenuItem.Click
         If TimerCloseForm.Enabled = True Then Exit Sub
         TimerOpenForm.Enabled = True
         GroupBoxConfigure.Visible = False
@@ -106,7 +106,7 @@ Partial Public Class MainForm
     End Sub
 
     'DONATE---------------------------------------------------------------------------------------------------------------
-    Private Sub DonateToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub DonateToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles DonateToolStripMenuItem.Click
         If Langue = "FRA" Then
             MsgBox("Merci pour votre soutient!", 0, "ExampleSoft")
             Process.Start("https://www.paypal.com/cgi-bin/webscr?cmd=_donations&business=YOUR_PAYPAL_BUTTON_ID&lc=FR&item_name=ExampleSoft&currency_code=EUR&bn=PP%2dDonationsBF%3abtn_donate_LG%2egif%3aNonHosted")
@@ -117,7 +117,7 @@ Partial Public Class MainForm
     End Sub
 
     'SELECT STORAGE FOLDER------------------------------------------------------------------------------------------------------
-    Private Sub TextBox0_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub TextBox0_Click(sender As System.Object, e As System.EventArgs) Handles TextBox0.Click
         FolderBrowserDialog1.RootFolder = Environment.SpecialFolder.MyComputer
         FolderBrowserDialog1.SelectedPath = TextBox0.Text
         If FolderBrowserDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -126,23 +126,23 @@ Partial Public Class MainForm
     End Sub
 
     'DYNAMIC TEXT----------------------------------------------------------------------------------------------------------------
-    Private Sub PlaySafeToolStripMenuItem_MouseHover(sender As System.Object, e As System.EventArgs)
+    Private Sub PlaySafeToolStripMenuItem_MouseHover(sender As System.Object, e As System.EventArgs) Handles PlaySafeToolStripMenuItem.MouseHover
         LabelOnlineInfo.Text = DYNTEXT_ToolStripPlaySafe
         Exit Sub
     End Sub
 
 
-    Private Sub PlaySafeToolStripMenuItem_MouseLeave(sender As System.Object, e As System.EventArgs)
+    Private Sub PlaySafeToolStripMenuItem_MouseLeave(sender As System.Object, e As System.EventArgs) Handles PlaySafeToolStripMenuItem.MouseLeave
         LabelOnlineInfo.Text = DYNTEXT_OnlineInfo
         Exit Sub
     End Sub
 
-    Private Sub FTPToolStripMenuItem_MouseHover(sender As System.Object, e As System.EventArgs)
+    Private Sub FTPToolStripMenuItem_MouseHover(sender As System.Object, e As System.EventArgs) Handles FTPToolStripMenuItem.MouseHover
         LabelOnlineInfo.Text = DYNTEXT_ToolStripFTP
         Exit Sub
     End Sub
 
-    Private Sub FTPToolStripMenuItem_MouseLeave(sender As System.Object, e As System.EventArgs)
+    Private Sub FTPToolStripMenuItem_MouseLeave(sender As System.Object, e As System.EventArgs) Handles FTPToolStripMenuItem.MouseLeave
         LabelOnlineInfo.Text = DYNTEXT_OnlineInfo
     End Sub
 
@@ -167,12 +167,12 @@ Partial Public Class MainForm
     End Sub
 
 
-    Private Sub ConfigureToolStripMenuItem_MouseHover(sender As System.Object, e As System.EventArgs)
+    Private Sub ConfigureToolStripMenuItem_MouseHover(sender As System.Object, e As System.EventArgs) Handles ConfigureToolStripMenuItem.MouseHover
         LabelOnlineInfo.Text = DYNTEXT_ToolStripConfig
         Exit Sub
     End Sub
 
-    Private Sub ConfigureToolStripMenuItem_MouseLeave(sender As System.Object, e As System.EventArgs)
+    Private Sub ConfigureToolStripMenuItem_MouseLeave(sender As System.Object, e As System.EventArgs) Handles ConfigureToolStripMenuItem.MouseLeave
         LabelOnlineInfo.Text = DYNTEXT_OnlineInfo
         Exit Sub
     End Sub
@@ -350,13 +350,13 @@ Partial Public Class MainForm
         LabelListCountGames.Text = CStr(ListBoxGames.Items.Count)
     End Sub
     'Right click on listbox set selection to nothing---------------------------------------------------------------------------------
-    Private Sub ListBoxGames_RightClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ListBoxGames_RightClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles ListBoxGames.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Right Then
             ListBoxGames.SelectedItem = Nothing
         End If
     End Sub
 
-    Private Sub ListBoxStorage_RightClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ListBoxStorage_RightClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles ListBoxStorage.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Right Then
             ListBoxStorage.SelectedItem = Nothing
         End If
@@ -479,7 +479,7 @@ Partial Public Class MainForm
     End Function
 
     'BUTTONS---------------------------------------------------------------------------------------------------------------------------
-    Private Sub ButtonGetList_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonGetList_Click(sender As System.Object, e As System.EventArgs) Handles ButtonGetList.Click
         ListBoxGames.Items.Clear()
         'Search games from XMl Database to list upper listbox(main listbox)
         Try
