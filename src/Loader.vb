@@ -17,6 +17,8 @@ Public Class Loader
         If File.Exists(ConfigFolder & "\SGMPrefs.ini") Then
             Dim Prefs As String() = File.ReadAllLines(ConfigFolder & "\SGMPrefs.ini")
             If Prefs.Length >= 12 Then
+                ' Manual, so that the saved place is not centred over again when the window shows.
+                MainForm.StartPosition = FormStartPosition.Manual
                 MainForm.Location = New Point(CInt(Prefs(0)), CInt(Prefs(1)))
                 MainForm.TextBox0.Text = Prefs(2)
                 MainForm.ComboBoxSelectionMode.SelectedItem = Prefs(3)

@@ -1,0 +1,103 @@
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' The running program for the tests: the MainForm default instance, shown on its own UI thread as
+''' the program's start shows it. Every test drives it through its own controls.
+''' </summary>
+Public Class Program
+    Public Shared ReadOnly Folder As String = AppDomain.CurrentDomain.BaseDirectory
+    Public Shared ReadOnly Stubs As String = Path.GetFullPath(Path.Combine(Folder, "..\..\..\..\stubs").Replace("\", "/"))
+    Public Shared ReadOnly Home As String = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
+    Public Shared ReadOnly Config As String = Home & "/BraraVex Interactive/Savegame Manager/Config"
+    Public Shared Form As PelviRel.MainForm
+
+    Public Sub New()
+        Start()
+    End Sub
+
+    ''' <summary>Starts the program: a new UI thread whose default instance is shown.</summary>
+    Public Shared Sub Start()
+        Dim Shown As New ManualResetEvent(False)
+        Dim UiThread As New Thread(Sub()
+                                       Form = PelviRel.My.MyProject.Forms.MainForm
+                                       AddHandler Form.Shown, Sub() Shown.Set()
+                                       Application.Run(Form)
+                                   End Sub)
+        UiThread.SetApartmentState(ApartmentState.STA)
+        UiThread.IsBackground = True
+        UiThread.Start()
+        Assert.True(Shown.WaitOne(60000), "the main window did not show")
+    End Sub
+
+    ''' <summary>Closes the window as the user does, then starts the program again.</summary>
+    Public Shared Sub Restart()
+        UI(Sub() Form.Close())
+        Start()
+    End Sub
+
+    Public Shared Sub UI(ByVal Action As Action)
+        Form.Invoke(Action)
+    End Sub
+
+    Public Shared Function UI(Of T)(ByVal Func As Func(Of T)) As T
+        Return CType(Form.Invoke(Func), T)
+    End Function
+
+    ''' <summary>Waits until Condition, read on the UI thread, holds.</summary>
+    Public Shared Sub WaitFor(ByVal Condition As Func(Of Boolean), Optional ByVal Seconds As Integer = 20)
+        Dim Limit As Date = Date.Now.AddSeconds(Seconds)
+        Do Until UI(Condition)
+            Assert.True(Date.Now < Limit, "timed out waiting")
+            Thread.Sleep(50)
+        Loop
+    End Sub
+
+    ''' <summary>
+    ''' Answers the next modal dialog from a timer on the UI thread: Before runs first (a folder
+    ''' browser's pick), then the button whose text is Button is clicked. Returns the dialogs seen.
+    ''' </summary>
+    Public Shared Function Answer(ByVal Button As String, Optional ByVal Before As Action(Of Form) = Nothing) As List(Of String)
+        Dim Seen As New List(Of String)
+        UI(Sub()
+               Dim Ticker As New System.Windows.Forms.Timer With {.Interval = 100}
+               AddHandler Ticker.Tick, Sub()
+                                           For Each Dialog As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                               If Not Dialog.Modal Then Continue For
+                                               Dim Found = Buttons(Dialog).FirstOrDefault(Function(b) b.Text.Replace("&", "") = Button)
+                                               If Found Is Nothing Then Continue For
+                                               Ticker.Stop()
+                                               Seen.Add(Dialog.Text)
+                                               If Before IsNot Nothing Then Before(Dialog)
+                                               Found.PerformClick()
+                                               Return
+                                           Next
+                                       End Sub
+               Ticker.Start()
+           End Sub)
+        Return Seen
+    End Function
+
+    Private Shared Function Buttons(ByVal Parent As Control) As IEnumerable(Of Button)
+        Return Parent.Controls.OfType(Of Button)().Concat(Parent.Controls.Cast(Of Control).SelectMany(Function(c) Buttons(c)))
+    End Function
+
+    ''' <summary>Raises a handler that the user reaches without a button (a picture or a menu item).</summary>
+    Public Shared Sub Raise(ByVal Target As Object, ByVal OnEvent As String, Optional ByVal Args As EventArgs = Nothing)
+        UI(Sub() Target.GetType().GetMethod(OnEvent, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, New Type() {If(Args, EventArgs.Empty).GetType()}, Nothing).Invoke(Target, New Object() {If(Args, EventArgs.Empty)}))
+    End Sub
+
+    ''' <summary>A folder under the test run's home, made afresh, holding one save file.</summary>
+    Public Shared Function SaveFolder(ByVal Relative As String, Optional ByVal Content As String = "save") As String
+        Dim Full As String = Path.Combine(Home, Relative.Replace("\", "/"))
+        If Directory.Exists(Full) Then Directory.Delete(Full, True)
+        Directory.CreateDirectory(Full)
+        File.WriteAllText(Full & "/slot1.sav", Content)
+        Return Full
+    End Function
+End Class
+
+<CollectionDefinition("Program")>
+Public Class ProgramCollection
+    Implements ICollectionFixture(Of Program)
+End Class
