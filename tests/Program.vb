@@ -87,6 +87,48 @@ Public Class Program
         UI(Sub() Target.GetType().GetMethod(OnEvent, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, New Type() {If(Args, EventArgs.Empty).GetType()}, Nothing).Invoke(Target, New Object() {If(Args, EventArgs.Empty)}))
     End Sub
 
+    ''' <summary>Clicks a button as the user does: its tab is shown first.</summary>
+    Public Shared Sub Click(ByVal Target As Button)
+        UI(Sub()
+               Dim Page = TryCast(Target.Parent, TabPage)
+               If Page IsNot Nothing Then Form.TabControl1.SelectedTab = Page
+               Target.PerformClick()
+           End Sub)
+    End Sub
+
+    ''' <summary>Selects exactly the given items of a list.</summary>
+    Public Shared Sub SelectItems(ByVal List As ListBox, ParamArray Items As String())
+        UI(Sub()
+               List.ClearSelected()
+               For Each Item In Items
+                   List.SetSelected(List.Items.IndexOf(Item), True)
+               Next
+           End Sub)
+    End Sub
+
+    Public Shared Function Items(ByVal List As Object) As List(Of String)
+        Return UI(Function() CType(List.Items, IEnumerable).Cast(Of Object).Select(Function(i) i.ToString()).ToList())
+    End Function
+
+    ''' <summary>A field of the running window that the program keeps to itself.</summary>
+    Public Shared Function Field(ByVal Name As String) As Object
+        Return GetType(PelviRel.MainForm).GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Form)
+    End Function
+
+    ''' <summary>Makes a new storage folder and chooses it as the storage location.</summary>
+    Public Shared Function NewStorage(ByVal Name As String) As String
+        Dim Storage As String = Path.Combine(Home, Name)
+        If Directory.Exists(Storage) Then Directory.Delete(Storage, True)
+        Directory.CreateDirectory(Storage)
+        UI(Sub() Form.TextBox0.Text = Storage)
+        Return Storage
+    End Function
+
+    ''' <summary>Sets an option of the Configure panel by clicking its box when it differs.</summary>
+    Public Shared Sub SetOption(ByVal Box As PictureBox, ByVal State As String, ByVal Value As Boolean)
+        If CBool(GetType(PelviRel.MainForm).GetField(State).GetValue(Form)) <> Value Then Raise(Box, "OnClick")
+    End Sub
+
     ''' <summary>A folder under the test run's home, made afresh, holding one save file.</summary>
     Public Shared Function SaveFolder(ByVal Relative As String, Optional ByVal Content As String = "save") As String
         Dim Full As String = Path.Combine(Home, Relative.Replace("\", "/"))
