@@ -44,7 +44,8 @@ Public Class Loader
         Dim Language As New IniFile(Application.StartupPath & "\Language.ini")
         With MainForm
             .DYNTEXT_ListboxNoItemsFound = Language.ReadValue(.Langue, "ListboxNoItemsFound")
-            .DYNTEXT_OnlineInfo = Language.ReadValue(.Langue, "OnlineInfo")
+            ' UpdateChecker may have set the server's text already.
+            If .DYNTEXT_OnlineInfo Is Nothing Then .DYNTEXT_OnlineInfo = Language.ReadValue(.Langue, "OnlineInfo")
             .DYNTEXT_Refresh = Language.ReadValue(.Langue, "Refresh")
             .DYNTEXT_SendMail = Language.ReadValue(.Langue, "SendMail")
             .DYNTEXT_SteamRestore = Language.ReadValue(.Langue, "SteamRestore")

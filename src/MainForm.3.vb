@@ -251,7 +251,7 @@ Partial Public Class MainForm
                 Dim wClient As New WebClient
                 Dim Result As String = System.Text.Encoding.ASCII.GetString(wClient.DownloadData("http://downloads.example/Savegame%20Manager/SGMfileversion.txt"))
                 'VERSION UPDATE
-                If Not Me.ProductVersion = Result Then
+                If Not Application.ProductVersion = Result Then
                     GroupBoxUpdater.Text = "New version (" + Result + ")"
                     Dim wTimer As New System.Threading.TimerCallback(AddressOf UpdateAvailable)
                     Dim wStateTimer As Threading.Timer
@@ -267,8 +267,8 @@ Partial Public Class MainForm
             Console.WriteLine("ERROR : UPDATECHECKER" + vbNewLine + ex.Message + vbNewLine + Date.Now + vbNewLine + "------------------------------")
         End Try
     End Sub
-    Sub UpdateAvailable(ByVal state As Object) 'TimerCallback of UpdateChecker: one step up a call.
-        TimerUpdaterOpen()
+    Sub UpdateAvailable(ByVal state As Object) 'TimerCallback of UpdateChecker: one step up a call, until Download is clicked.
+        If ButtonDownloadUpdate.Visible Then TimerUpdaterOpen()
     End Sub
     Private Sub ButtonDownloadUpdate_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonDownloadUpdate.Click
         ButtonDownloadUpdate.Visible = False

@@ -203,7 +203,7 @@ Partial Public Class MainForm
                     ListBoxSteamCloud.Items.Clear()
                     Dim directoryList As String() = Directory.GetDirectories(LabelSteamPath.Text & "\userdata\")
                     For Each dirPath As String In directoryList
-                        ComboBoxSteamID.Items.Add(dirPath.Substring(dirPath.LastIndexOf("\") + 1))
+                        ComboBoxSteamID.Items.Add(IO.Path.GetFileName(dirPath))
                     Next
                     ' SteamSaveMode decides the copy direction later: "SAVE" copies from Steam to
                     ' the store, "RESTORE" copies from the store back to Steam.
@@ -217,7 +217,7 @@ Partial Public Class MainForm
                     ' subfolder, one folder per ID.
                     Dim directoryList As String() = Directory.GetDirectories(TextBox0.Text & "\Steam\")
                     For Each dirPath As String In directoryList
-                        ComboBoxSteamID.Items.Add(dirPath.Substring(dirPath.LastIndexOf("\") + 1))
+                        ComboBoxSteamID.Items.Add(IO.Path.GetFileName(dirPath))
                     Next
                     SteamSaveMode = "RESTORE"
                     ButtonSteamSaveRestore.Text = DYNTEXT_SteamRestore
@@ -238,7 +238,7 @@ Partial Public Class MainForm
                     ListBoxSteamCloud.Items.Clear()
                     Dim directoryList As String() = Directory.GetDirectories(LabelSteamPath.Text & "\userdata\" & ComboBoxSteamID.SelectedItem.ToString)
                     For Each dirPath As String In directoryList
-                        ListBoxSteamCloud.Items.Add(dirPath.Substring(dirPath.LastIndexOf("\") + 1))
+                        ListBoxSteamCloud.Items.Add(IO.Path.GetFileName(dirPath))
                     Next
                     ' The "config" folder is dropped from the list, so only the remaining
                     ' subfolders are shown.
@@ -252,7 +252,7 @@ Partial Public Class MainForm
                     ListBoxSteamCloud.Items.Clear()
                     Dim directoryList As String() = Directory.GetDirectories(TextBox0.Text & "\Steam\" & ComboBoxSteamID.SelectedItem.ToString)
                     For Each dirPath As String In directoryList
-                        ListBoxSteamCloud.Items.Add(dirPath.Substring(dirPath.LastIndexOf("\") + 1))
+                        ListBoxSteamCloud.Items.Add(IO.Path.GetFileName(dirPath))
                     Next
                     If ListBoxSteamCloud.Items.Contains("config") = True Then
                         ListBoxSteamCloud.Items.Remove("config")

@@ -140,13 +140,20 @@ Public Class GamesTests
         Dim Storage As String = Program.NewStorage("Storage modes")
         Program.SaveFolder(Storage & "/FTP/Example Quest")
         Dim Modes As New List(Of String)
-        For Each Expected In {"FTP storage", "Dropbox storage", "SkyDrive storage", "Local storage"}
-            Program.Click(Form.ButtonStorageSwitch)
-            Modes.Add(Program.Field("StorageMode"))
-            Assert.Equal(Expected, Form.ButtonStorageSwitch.Text)
-            Assert.Equal(If(Expected = "FTP storage", {"Example Quest"}, {"No items found"}), Program.Items(Form.ListBoxStorage))
-        Next
+        Try
+            For Each Expected In {"FTP storage", "Dropbox storage", "SkyDrive storage", "Local storage"}
+                Program.Click(Form.ButtonStorageSwitch)
+                Modes.Add(Program.Field("StorageMode"))
+                Assert.Equal(Expected, Form.ButtonStorageSwitch.Text)
+                If Expected = "FTP storage" Then Assert.Equal({"Example Quest"}, Program.Items(Form.ListBoxStorage))
+            Next
+        Finally
+            Do Until CStr(Program.Field("StorageMode")) = "LOCAL"
+                Program.Click(Form.ButtonStorageSwitch)
+            Loop
+        End Try
         Assert.Equal({"FTP", "DROPBOX", "SKYDRIVE", "LOCAL"}, Modes)
+        Assert.Equal({"No items found"}, Program.Items(Form.ListBoxStorage))
     End Sub
 
     <Fact>

@@ -6,27 +6,45 @@ Imports System.Threading
 ''' the program's start shows it. Every test drives it through its own controls.
 ''' </summary>
 Public Class Program
+    Implements IDisposable
     Public Shared ReadOnly Folder As String = AppDomain.CurrentDomain.BaseDirectory
     Public Shared ReadOnly Stubs As String = Path.GetFullPath(Path.Combine(Folder, "..\..\..\..\stubs").Replace("\", "/"))
+    Public Shared ReadOnly StandIns As String = If(Environment.GetEnvironmentVariable("PELVIREL_STANDINS"), "/tmp/pelvirel-standins")
     Public Shared ReadOnly Home As String = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
     Public Shared ReadOnly Config As String = Home & "/BraraVex Interactive/Savegame Manager/Config"
     Public Shared Form As PelviRel.MainForm
 
+    ' The one UI thread of the run, with a control of its own to reach it between two windows.
+    Private Shared UiThread As Control
+
     Public Sub New()
+        Dim Ready As New ManualResetEvent(False)
+        Dim MessageLoop As New Thread(Sub()
+                                          UiThread = New Control()
+                                          UiThread.CreateControl()
+                                          Ready.Set()
+                                          Application.Run()
+                                      End Sub)
+        MessageLoop.SetApartmentState(ApartmentState.STA)
+        MessageLoop.IsBackground = True
+        MessageLoop.Start()
+        Ready.WaitOne()
         Start()
     End Sub
 
-    ''' <summary>Starts the program: a new UI thread whose default instance is shown.</summary>
+    ''' <summary>Closes the window at the end, as the user does.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UI(Sub() Form.Close())
+    End Sub
+
+    ''' <summary>Starts the program: the default instance is shown on the UI thread.</summary>
     Public Shared Sub Start()
         Dim Shown As New ManualResetEvent(False)
-        Dim UiThread As New Thread(Sub()
-                                       Form = PelviRel.My.MyProject.Forms.MainForm
-                                       AddHandler Form.Shown, Sub() Shown.Set()
-                                       Application.Run(Form)
-                                   End Sub)
-        UiThread.SetApartmentState(ApartmentState.STA)
-        UiThread.IsBackground = True
-        UiThread.Start()
+        UiThread.Invoke(Sub()
+                            Form = PelviRel.My.MyProject.Forms.MainForm
+                            AddHandler Form.Shown, Sub() Shown.Set()
+                            Form.Show()
+                        End Sub)
         Assert.True(Shown.WaitOne(60000), "the main window did not show")
     End Sub
 
@@ -55,23 +73,26 @@ Public Class Program
 
     ''' <summary>
     ''' Answers the next modal dialog from a timer on the UI thread: Before runs first (a folder
-    ''' browser's pick), then the button whose text is Button is clicked. Returns the dialogs seen.
+    ''' browser's pick), then the button whose text is Button is clicked. Returns the titles seen.
     ''' </summary>
     Public Shared Function Answer(ByVal Button As String, Optional ByVal Before As Action(Of Form) = Nothing) As List(Of String)
         Dim Seen As New List(Of String)
         UI(Sub()
                Dim Ticker As New System.Windows.Forms.Timer With {.Interval = 100}
+               Dim Clicked As Form = Nothing
                AddHandler Ticker.Tick, Sub()
-                                           For Each Dialog As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                               If Not Dialog.Modal Then Continue For
-                                               Dim Found = Buttons(Dialog).FirstOrDefault(Function(b) b.Text.Replace("&", "") = Button)
-                                               If Found Is Nothing Then Continue For
+                                           Dim Open = Application.OpenForms.Cast(Of Form).ToList()
+                                           If Clicked Is Nothing Then
+                                               Clicked = Open.FirstOrDefault(Function(Dialog) Dialog.Modal And Buttons(Dialog).Any(Function(b) b.Text.Replace("&", "") = Button))
+                                               If Clicked Is Nothing Then Return
+                                               Seen.Add(Clicked.Text)
+                                               If Before IsNot Nothing Then Before(Clicked)
+                                           ElseIf Not Open.Contains(Clicked) Then
                                                Ticker.Stop()
-                                               Seen.Add(Dialog.Text)
-                                               If Before IsNot Nothing Then Before(Dialog)
-                                               Found.PerformClick()
                                                Return
-                                           Next
+                                           End If
+                                           ' Clicked again on each tick until the dialog has closed.
+                                           Buttons(Clicked).First(Function(b) b.Text.Replace("&", "") = Button).PerformClick()
                                        End Sub
                Ticker.Start()
            End Sub)

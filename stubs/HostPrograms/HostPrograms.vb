@@ -4,8 +4,6 @@
 '             %APPDATA%\Dropbox\host.db (Base64), then runs until it is stopped.
 '  SkyDrive - the SkyDrive client: makes its sync folder, records it as UserFolder under
 '             HKCU\Software\Microsoft\SkyDrive in Mono's registry, then runs until it is stopped.
-'  XdgOpen  - the desktop's file and web browser (called through the xdg-open launcher): adds
-'             what it is asked to open as a line of opened.txt in the stand-ins' folder.
 '  Steam    - a Steam install in the folder given: one Steam ID with two app folders and config,
 '             the manifest of one app, and InstallPath under HKLM\Software\(Wow6432Node\)Valve\Steam.
 Imports System.IO
@@ -28,11 +26,11 @@ Module HostPrograms
             Case "SkyDrive"
                 Dim Sync As String = Path.Combine(Home, "SkyDrive")
                 Directory.CreateDirectory(Sync)
-                Registry.CurrentUser.CreateSubKey("Software\Microsoft\SkyDrive").SetValue("UserFolder", Sync)
+                Using Key As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\Microsoft\SkyDrive")
+                    Key.SetValue("UserFolder", Sync)
+                    Key.Flush()
+                End Using
                 Thread.Sleep(Timeout.Infinite)
-            Case "XdgOpen"
-                Dim StandIns As String = Path.GetDirectoryName(Path.GetFullPath(Environment.GetCommandLineArgs()(0)))
-                File.AppendAllText(Path.Combine(StandIns, "opened.txt"), String.Join(" ", Args) & vbLf)
             Case "Steam"
                 Dim Steam As String = Path.GetFullPath(Args(0))
                 For Each Folder As String In {"userdata/12345678/440/remote", "userdata/12345678/730/remote", "userdata/12345678/config", "SteamApps"}
