@@ -61,10 +61,12 @@ Public Class Loader
             .DYNTEXT_ToolStripPlaySafe = Language.ReadValue(.Langue, "ToolStripPlaySafe")
         End With
 
-        ' "Get lists on startup"
+        ' "Get lists on startup": the two Get list handlers, called by name as PerformClick does
+        ' nothing while the window, or the Storage tab, is not shown yet.
         If MainForm.StateCheckboxAutoGetlist = True Then
-            MainForm.ButtonGetList.PerformClick()
-            MainForm.ButtonStorageGetList.PerformClick()
+            For Each Handler As String In {"ButtonGetList_Click", "ButtonStorageGetList_Click"}
+                GetType(MainForm).InvokeMember(Handler, Reflection.BindingFlags.InvokeMethod Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, MainForm, {Nothing, EventArgs.Empty})
+            Next
         End If
         ' "Open menu on start", as PictureBoxMenu_Click opens it; SkinChecker sets the pictures.
         If MainForm.StateCheckboxOpenMenu = True Then

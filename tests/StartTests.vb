@@ -35,8 +35,9 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub Close_SavesWhatTheNextStartBringsBack()
+    Public Sub Close_SavesWhatTheNextStartBringsBack_AndDeletesTheDatabase()
         Dim Storage As String = Program.SaveFolder("Restart storage")
+        Program.SaveFolder(Storage & "/Games/Example Quest")
         Program.UI(Sub()
                        With Program.Form
                            .Location = New Point(40, 30)
@@ -47,7 +48,11 @@ Public Class StartTests
                        End With
                    End Sub)
         Program.Raise(Program.Form.PictureBoxCheckbox3, "OnClick")
-        Program.Restart()
+        Program.SetOption(Program.Form.PictureBoxCheckbox1, "StateCheckboxAutoGetlist", True)
+        Dim Database As String = Program.Field("DatabaseLocation")
+        Program.UI(Sub() Program.Form.Close())
+        Assert.False(File.Exists(Database))
+        Program.Start()
         Try
             With Program.Form
                 Assert.Equal(New Point(40, 30), Program.UI(Function() .Location))
@@ -60,6 +65,9 @@ Public Class StartTests
                 Assert.Contains("Kept title", .ListBoxIgnore.Items.Cast(Of String))
                 Assert.Equal(CStr(.ListBoxIgnore.Items.Count), .LabelListCountIgnored.Text)
                 Assert.Equal("Refresh", .DYNTEXT_Refresh)
+                ' "Get lists on startup" listed the storage; "Open menu on start" opened the menu.
+                Assert.Equal({"Example Quest"}, Program.Items(.ListBoxStorage))
+                Assert.True(.MenuState)
             End With
         Finally
             Program.UI(Sub()
@@ -68,6 +76,7 @@ Public Class StartTests
                            Program.Form.ListBoxIgnore.Items.Remove("Kept title")
                        End Sub)
             Program.Raise(Program.Form.PictureBoxCheckbox3, "OnClick")
+            Program.SetOption(Program.Form.PictureBoxCheckbox1, "StateCheckboxAutoGetlist", False)
         End Try
     End Sub
 
