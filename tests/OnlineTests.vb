@@ -32,7 +32,6 @@ Public Class OnlineTests
         Program.WaitFor(Function() Form.GroupBoxUpdater.Location.Y = 420)
         Dim Renamed As String = Path.Combine(Program.Folder, "Savegame Manager 2.5.exe")
         Dim Shortcut As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Desktop), "Savegame Manager.lnk")
-        Directory.CreateDirectory(Path.GetDirectoryName(Shortcut))
         If File.Exists(Renamed) Then File.Delete(Renamed)
         Program.UI(Sub() Form.ButtonDownloadUpdate.PerformClick())
         Program.WaitFor(Function() Form.GroupBoxUpdater.Location.Y = 500)
