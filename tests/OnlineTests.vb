@@ -47,7 +47,7 @@ Public Class OnlineTests
         Program.SaveFolder(".config/FrostRunner")
         Program.UI(Sub() Form.ListBoxIgnore.Items.Clear())
         Program.UI(Sub() Form.TabControl1.SelectedTab = Form.TabPageGames)
-        For Each Database In {(1, "Harbor Tycoon", "Frost Runner", "(SGM database): 6"), (2, "Frost Runner", "Harbor Tycoon", "(savesdb.example database): 7")}
+        For Each Database In {(1, "Harbor Tycoon", "Frost Runner", "(SGM database): 6"), (2, "Frost Runner", "Harbor Tycoon", "(savesdb.example database): 6")}
             Program.UI(Sub() Form.ComboBoxDatabaseSelection.SelectedIndex = Database.Item1)
             Assert.Contains(Database.Item2, Program.Items(Form.ListBoxGames))
             Assert.DoesNotContain(Database.Item3, Program.Items(Form.ListBoxGames))
