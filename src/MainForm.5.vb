@@ -300,19 +300,20 @@ Partial Public Class MainForm
                 ' ...\Games\-Custom Paths\Foo.
                 Dim norraToSplitted As String() = CustomPath.Split(">")
                 If norraToSplitted.Last.ToString = "ENABLED" Then
-                    ' Maximum grows only for enabled entries, so the completion check after the
-                    ' loop counts games and enabled custom paths together.
-                    TrackBarProgress.Maximum += 1
+                    ' Maximum grows only for enabled entries whose local folder exists, so the
+                    ' completion check after the loop counts games and copied custom paths together.
                     If System.IO.Directory.Exists(norraToSplitted.First) Then
+                        TrackBarProgress.Maximum += 1
                         My.Computer.FileSystem.CopyDirectory(norraToSplitted.First, TextBox0.Text & "\Games\-Custom Paths\" & norraToSplitted.ToArray.GetValue(1).ToString, True)
                         TrackBarProgress.Value += 1
                     End If
                 End If
             Next
         Catch ex As Exception
+            EnableChanges()
             Console.WriteLine("Error Custom Path : " & ex.Message)
         End Try
-        ' If a game copy failed, EnableChanges has already run in the catch above.
+        ' If a copy failed, EnableChanges has already run in a catch above.
         If TrackBarProgress.Value = TrackBarProgress.Maximum Then
             EnableChanges()
         End If
@@ -385,10 +386,10 @@ Partial Public Class MainForm
                 Dim CustomPath As String = norraTo.ToString
                 Dim norraToSplitted As String() = CustomPath.Split(">")
                 If norraToSplitted.Last.ToString = "ENABLED" Then
-                    TrackBarProgress.Maximum += 1
                     ' This only restores into custom folders that still exist locally. The copy
                     ' comes from the storage subfolder named by the second part of the entry.
                     If System.IO.Directory.Exists(norraToSplitted.First) Then
+                        TrackBarProgress.Maximum += 1
                         ' Overwrite is True here too, so local files with the same name are
                         ' replaced by the stored copies.
                         My.Computer.FileSystem.CopyDirectory(TextBox0.Text & "\Games\-Custom Paths\" & norraToSplitted.ToArray.GetValue(1).ToString, norraToSplitted.First, True)
@@ -397,6 +398,7 @@ Partial Public Class MainForm
                 End If
             Next
         Catch ex As Exception
+            EnableChanges()
             Console.WriteLine("Error Custom Path : " & ex.Message)
         End Try
 

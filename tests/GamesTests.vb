@@ -72,6 +72,7 @@ Public Class GamesTests
         Program.UI(Sub()
                        Form.ListBoxCustomPaths.Items.Add(Enabled & ">Mine>ENABLED")
                        Form.ListBoxCustomPaths.Items.Add(Disabled & ">Off>DISABLED")
+                       Form.ListBoxCustomPaths.Items.Add(Program.Home & "/Custom/Missing>Gone>ENABLED")
                    End Sub)
         Try
             GetList()
@@ -81,6 +82,7 @@ Public Class GamesTests
             Assert.False(Directory.Exists(Storage & "/Games/Sky Arena (Steam)"))
             Assert.Equal("custom", File.ReadAllText(Storage & "/Games/-Custom Paths/Mine/slot1.sav"))
             Assert.False(Directory.Exists(Storage & "/Games/-Custom Paths/Off"))
+            Assert.True(Form.ButtonSave.Enabled)
 
             ' The Storage tab lists what was saved; Remove and Ignore work there as on the Games tab.
             Program.Click(Form.ButtonStorageGetList)
@@ -104,6 +106,14 @@ Public Class GamesTests
             Program.Click(Form.ButtonRestore)
             Assert.Equal("save", File.ReadAllText(Program.Home & "/My Games/Example Quest/slot1.sav"))
             Assert.Equal("custom", File.ReadAllText(Enabled & "/slot1.sav"))
+            Assert.True(Form.ButtonRestore.Enabled)
+
+            ' A custom path added since the last save has nothing stored: the controls come back.
+            Program.UI(Sub() Form.ListBoxCustomPaths.Items.Add(Program.SaveFolder("Custom/New") & ">New>ENABLED"))
+            Program.Click(Form.ButtonStorageGetList)
+            Program.SelectItems(Form.ListBoxStorage, "Example Quest")
+            Program.Click(Form.ButtonRestore)
+            Assert.True(Form.ButtonRestore.Enabled)
         Finally
             Program.UI(Sub() Form.ListBoxCustomPaths.Items.Clear())
         End Try
