@@ -143,14 +143,17 @@ Partial Public Class MainForm
 
         Try
 
-            ' The second attempt after 500 ms is not caught, so a second failure escapes
-            ' FormClosed.
+            ' A second attempt follows after 500 ms; its failure is only written to the console.
             My.Computer.FileSystem.DeleteFile(DatabaseLocation)
 
         Catch ex As Exception
             Console.WriteLine("ERROR : DATABASE" & vbNewLine & ex.Message & vbNewLine & Date.Now & vbNewLine & "------------------------------")
             Thread.Sleep(500)
-            My.Computer.FileSystem.DeleteFile(DatabaseLocation)
+            Try
+                My.Computer.FileSystem.DeleteFile(DatabaseLocation)
+            Catch ex2 As Exception
+                Console.WriteLine("ERROR : DATABASE" & vbNewLine & ex2.Message & vbNewLine & Date.Now & vbNewLine & "------------------------------")
+            End Try
         End Try
     End Sub
 

@@ -78,6 +78,9 @@ Public Class StartTests
             Program.Raise(Program.Form.PictureBoxCheckbox3, "OnClick")
             Program.SetOption(Program.Form.PictureBoxCheckbox1, "StateCheckboxAutoGetlist", False)
         End Try
+        ' A database that cannot be deleted, twice over, does not stop the close.
+        File.Delete(Program.Field("DatabaseLocation"))
+        Program.Restart()
     End Sub
 
 End Class
