@@ -317,7 +317,8 @@ Partial Public Class MainForm
     End Sub
     Sub ResetOnlineText2() 'FIRST THREAD SUBPROCES
         Thread.Sleep(20000)
-        LabelOnlineInfo.Text = DYNTEXT_OnlineInfo
+        'On the UI thread, which the label belongs to, unless the window has been closed meanwhile.
+        If LabelOnlineInfo.IsHandleCreated Then LabelOnlineInfo.Invoke(New MethodInvoker(Sub() LabelOnlineInfo.Text = DYNTEXT_OnlineInfo))
         Exit Sub
     End Sub
 
