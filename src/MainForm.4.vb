@@ -469,9 +469,9 @@ Partial Public Class MainForm
         path = Replace(path, "%USERPROFILE%", Environment.GetFolderPath(Environment.SpecialFolder.UserProfile))
         path = Replace(path, "%SAVEDGAMES%", Environment.GetFolderPath(Environment.SpecialFolder.UserProfile) + "\Saved Games\")
         path = Replace(path, "%PROGRAMFILES%", Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles))
-        path = Replace(path, "%ALLUSERSPROFILE%", Environment.GetFolderPath(Environment.SpecialFolder.UserProfile) + "\Public\")
+        path = Replace(path, "%ALLUSERSPROFILE%", Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData))
         path = Replace(path, "%LOCALAPPDATA%Low", Environment.GetFolderPath(Environment.SpecialFolder.UserProfile) + "\AppData\LocalLow\")
-        path = Replace(path, "C:", Environment.GetFolderPath(Environment.SpecialFolder.MyComputer))
+        path = Replace(path, "C:", Environment.GetEnvironmentVariable("SystemDrive"))
         'STEAM GAMES PATHS
         If LabelSteamPath.Text <> "STEAM IS NOT DETECTED" Then
             path = Replace(path, "%STEAMAPPS%", LabelSteamPath.Text + "\SteamApps\")

@@ -39,6 +39,18 @@ Public Class GamesTests
         Assert.Equal({"No items found"}, GetList())
         Assert.Equal("1", Form.LabelListCountGames.Text)
         Program.UI(Sub() Form.ListBoxIgnore.Items.Clear())
+
+        ' A save under the all-users profile is looked for in the shared folder.
+        Dim Database As String = Program.Field("DatabaseLocation")
+        Dim Embedded As String = File.ReadAllText(Database)
+        Dim SharedSave As String = Program.SaveFolder(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "/Shared Game")
+        Try
+            File.WriteAllText(Database, Embedded.Replace("</Database>", "<Game id=""9"" name=""Shared Game""><Save path=""%ALLUSERSPROFILE%"" folder=""\Shared Game"" /><Storage path=""%STORAGE%"" folder=""Shared Game"" /></Game></Database>"))
+            Assert.Contains("Shared Game", GetList())
+        Finally
+            File.WriteAllText(Database, Embedded)
+            Directory.Delete(SharedSave, True)
+        End Try
     End Sub
 
     <Fact>
