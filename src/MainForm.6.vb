@@ -45,14 +45,14 @@ Partial Public Class MainForm
                 If StateCheckboxFullPlaySafe = False Then
                     If ListBoxGames.Items.Contains(xmlgame.Attribute(xmlgame.FirstAttribute.NextAttribute.Name).Value) Then
                         ' A folder path is Update_Path of the element's first attribute joined to
-                        ' its last attribute. GetLastWriteTime returns the same placeholder time
+                        ' its last attribute. NewestWriteTime gives the same placeholder time
                         ' for any missing folder, so two missing folders compare equal and nothing
                         ' is copied.
-                        Dim date1 As Date = Directory.GetLastWriteTime(Update_Path(xmlgamefirst.FirstAttribute.Value) & xmlgamefirst.LastAttribute.Value)
-                        Dim date2 As Date = Directory.GetLastWriteTime(Update_Path(xmlgamelast.FirstAttribute.Value) & xmlgamelast.LastAttribute.Value)
-                        ' A copy runs only when the two folders' times differ. Stamping both with
+                        Dim date1 As Date = NewestWriteTime(Update_Path(xmlgamefirst.FirstAttribute.Value) & xmlgamefirst.LastAttribute.Value)
+                        Dim date2 As Date = NewestWriteTime(Update_Path(xmlgamelast.FirstAttribute.Value) & xmlgamelast.LastAttribute.Value)
+                        ' A copy runs only when the two times differ. Stamping both folders with
                         ' Date.Now afterwards makes them equal, so later runs skip the game until
-                        ' its save folder is written again.
+                        ' its save folder or a file in it is written again.
                         If date1 <> date2 Then
                             If Directory.Exists(Update_Path(xmlgamefirst.FirstAttribute.Value) & xmlgamefirst.LastAttribute.Value) Then
                                 My.Computer.FileSystem.CopyDirectory(
@@ -99,6 +99,19 @@ Partial Public Class MainForm
             Next
         End Try
     End Sub
+
+    ''' <summary>
+    ''' The newest write time of a folder and of the files under it: a save that a game overwrites
+    ''' in place changes its file's time, not the folder's.
+    ''' </summary>
+    Private Function NewestWriteTime(ByVal folder As String) As Date
+        NewestWriteTime = Directory.GetLastWriteTime(folder)
+        If Directory.Exists(folder) Then
+            For Each SaveFile As String In Directory.GetFiles(folder, "*", SearchOption.AllDirectories)
+                If File.GetLastWriteTime(SaveFile) > NewestWriteTime Then NewestWriteTime = File.GetLastWriteTime(SaveFile)
+            Next
+        End If
+    End Function
 
 #End Region
 

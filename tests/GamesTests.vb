@@ -189,6 +189,17 @@ Public Class GamesTests
         Program.WaitFor(Function() CStr(Program.Field("PlaySafeState")) = "1")
         Assert.Equal("save", File.ReadAllText(Storage & "/Games/Example Quest/slot1.sav"))
 
+        ' A save overwritten in place leaves its folder's time as it was: it is backed up all the same.
+        Program.UI(Sub()
+                       File.SetLastWriteTime(Storage & "/Games/Example Quest/slot1.sav", Date.Today)
+                       File.WriteAllText(Program.Home & "/My Games/Example Quest/slot1.sav", "overwritten")
+                       For Each Folder In {Program.Home & "/My Games/Example Quest", Storage & "/Games/Example Quest"}
+                           Directory.SetLastWriteTime(Folder, Date.Today)
+                       Next
+                       Form.TimerPlaySafe.Interval = 100
+                   End Sub)
+        Program.WaitFor(Function() File.ReadAllText(Storage & "/Games/Example Quest/slot1.sav") = "overwritten")
+
         ' A storage place that cannot be written: the run fails and PlaySafe stops.
         Program.UI(Sub() Form.TextBox0.Text = Storage & "/Games/Example Quest/slot1.sav")
         Program.UI(Sub() Form.TimerPlaySafe.Interval = 100)
