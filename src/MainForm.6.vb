@@ -169,7 +169,7 @@ Partial Public Class MainForm
 
     Private Sub ButtonSendMail_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonSendMail.Click
         ' The mail is sent on a separate thread so the form stays responsive during the SMTP
-        ' exchange. The button stays disabled afterwards, which blocks a second send.
+        ' exchange. The button stays disabled after a send, which blocks a second send.
         Dim SendMailThread As Thread = New Thread(AddressOf SendMail)
         SendMailThread.Start()
         ButtonSendMail.Enabled = False
@@ -182,19 +182,24 @@ Partial Public Class MainForm
             MailMsg.To.Add("support@developer.example")
             ' Example: a ComboBoxContact text of "Bug" gives a subject of "Bug - SGM:" followed by
             ' the product version.
-            MailMsg.Subject = ComboBoxContact.Text & " - SGM:" & Application.ProductVersion.ToString
-            MailMsg.Body = RichTextboxContact.Text
+            ' The controls belong to the UI thread, so they are read and written through Invoke.
+            MailMsg.Subject = CStr(Invoke(New Func(Of String)(Function() ComboBoxContact.Text))) & " - SGM:" & Application.ProductVersion.ToString
+            MailMsg.Body = CStr(Invoke(New Func(Of String)(Function() RichTextboxContact.Text)))
             Dim SMTP As New SmtpClient("auth.smtp.1and1.fr")
             SMTP.Port = 587
             ' With EnableSsl on port 587, SmtpClient upgrades the plain connection with STARTTLS.
             SMTP.EnableSsl = True
             SMTP.Credentials = New System.Net.NetworkCredential("support@developer.example", "<SMTP_PASSWORD>")
             SMTP.Send(MailMsg)
-            ' The button text changes only after a successful send. A failure is only written to
-            ' the console.
-            ButtonSendMail.Text = DYNTEXT_SendMail
+            ' The button text changes only after a successful send. A failure is told, and the
+            ' button is enabled again for another try.
+            Invoke(New MethodInvoker(Sub() ButtonSendMail.Text = DYNTEXT_SendMail))
         Catch ex As Exception
             Console.WriteLine("ERROR : SENDMAIL" & vbNewLine & ex.Message & vbNewLine & Date.Now() & vbNewLine & "------------------------------")
+            If IsHandleCreated Then Invoke(New MethodInvoker(Sub()
+                                                             ButtonSendMail.Enabled = True
+                                                             MsgBox("ERROR : " & ex.Message)
+                                                         End Sub))
         End Try
     End Sub
 

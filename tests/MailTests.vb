@@ -26,20 +26,27 @@ Public Class MailTests
         Dim Output As New StringWriter
         Dim Before = Console.Out
         Console.SetOut(Output)
+        Dim Told = Program.Answer("OK")
         Try
             Program.UI(Sub() Form.ButtonSendMail.PerformClick())
             Program.WaitFor(Function() Output.ToString().Contains("ERROR : SENDMAIL"))
+            Program.WaitFor(Function() Told.Count = 1)
         Finally
             Console.SetOut(Before)
             Process.Start(New ProcessStartInfo("bash", """" & Program.Stubs & "/start"" mail") With {.UseShellExecute = False}).WaitForExit()
         End Try
         Assert.Equal("Send", Form.ButtonSendMail.Text)
-        Assert.False(Form.ButtonSendMail.Enabled)
+        Assert.True(Form.ButtonSendMail.Enabled)
 
+        ' The send thread reaches the window's controls on their own thread.
         Dim Count As Integer = MailCount()
-        Program.UI(Sub() Form.ButtonSendMail.Enabled = True)
-        Program.UI(Sub() Form.ButtonSendMail.PerformClick())
-        Program.WaitFor(Function() Form.ButtonSendMail.Text = "Mail sent!")
+        Control.CheckForIllegalCrossThreadCalls = True
+        Try
+            Program.UI(Sub() Form.ButtonSendMail.PerformClick())
+            Program.WaitFor(Function() Form.ButtonSendMail.Text = "Mail sent!")
+        Finally
+            Control.CheckForIllegalCrossThreadCalls = False
+        End Try
         Assert.Equal(Count + 1, MailCount())
         Dim Mail As String = File.ReadAllText(Mails & "/" & (Count + 1) & ".eml")
         Assert.Contains("Subject: Report a bug - SGM:2.4" & vbCrLf, Mail)
