@@ -315,6 +315,7 @@ Partial Public Class MainForm
                 My.Computer.FileSystem.CopyDirectory(LabelSteamPath.Text & "\userdata\" & ComboBoxSteamID.Text, SteamSaveFolder & ComboBoxSteamID.Text, True)
             Catch ex As Exception
                 Console.WriteLine("ERROR : STEAMSAVERESTORE" & vbNewLine & ex.Message & vbNewLine & Date.Now() & vbNewLine & "------------------------------")
+                MsgBox("ERROR : " & ex.Message)
             End Try
         End If
         If SteamSaveMode = "RESTORE" Then
@@ -325,6 +326,7 @@ Partial Public Class MainForm
                 My.Computer.FileSystem.CopyDirectory(SteamRestoreFolder & ComboBoxSteamID.Text, LabelSteamPath.Text & "\userdata\" & ComboBoxSteamID.Text, True)
             Catch ex As Exception
                 Console.WriteLine("ERROR : STEAMSAVERESTORE" & vbNewLine & ex.Message & vbNewLine & Date.Now() & vbNewLine & "------------------------------")
+                MsgBox("ERROR : " & ex.Message)
             End Try
         End If
         ButtonSteamOpenFolder.Visible = False

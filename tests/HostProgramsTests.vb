@@ -33,6 +33,17 @@ Public Class HostProgramsTests
         Assert.Equal("Restore", Form.ButtonSteamSaveRestore.Text)
         Program.Click(Form.ButtonSteamSaveRestore)
         Assert.Equal("440", File.ReadAllText(Steam & "/userdata/12345678/440/remote/cloud.sav"))
+
+        ' A save that cannot be written (the storage is a file) is told.
+        Program.UI(Sub()
+                       Form.TextBox0.Text = Storage & "/Steam/12345678/440/remote/cloud.sav"
+                       Form.ComboBoxSteamFromList.SelectedItem = "Steam Cloud"
+                       Form.ComboBoxSteamID.SelectedIndex = 0
+                   End Sub)
+        Dim Told = Program.Answer("OK")
+        Program.Click(Form.ButtonSteamSaveRestore)
+        Program.WaitFor(Function() Told.Count = 1)
+        Program.UI(Sub() Form.TextBox0.Text = Storage)
     End Sub
 
     <Fact>
