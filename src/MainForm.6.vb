@@ -448,6 +448,7 @@ Partial Public Class MainForm
         ButtonCustomDelete.Enabled = False
     End Sub
     Private Sub ButtonCustomRequest_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonCustomRequest.Click
+        Dim ContactText As String = RichTextboxContact.Text
         Try
             Dim MailMsg As New MailMessage()
             MailMsg.From = New MailAddress("contact@sender.example")
@@ -467,8 +468,8 @@ Partial Public Class MainForm
             SMTP.EnableSsl = True
             SMTP.Credentials = New System.Net.NetworkCredential("support@developer.example", "<SMTP_PASSWORD>")
             SMTP.Send(MailMsg)
-            ' The contact box is cleared only after a successful send. After a failure the
-            ' appended paths stay there, and a retry appends them again.
+            ' The contact box is cleared only after a successful send. After a failure it gets its
+            ' text back without the appended paths, so a retry appends them once.
             RichTextboxContact.Text = ""
             ButtonCustomRequest.Enabled = False
             MsgBox("Game submitted!" & vbNewLine & _
@@ -476,6 +477,8 @@ Partial Public Class MainForm
                    vbOKOnly + vbInformation)
         Catch ex As Exception
             Console.WriteLine("ERROR : CUSTOMREQUEST" & vbNewLine & ex.Message & vbNewLine & Date.Now() & vbNewLine & "------------------------------")
+            RichTextboxContact.Text = ContactText
+            MsgBox("ERROR : " & ex.Message)
         End Try
     End Sub
 
