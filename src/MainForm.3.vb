@@ -249,7 +249,7 @@ Partial Public Class MainForm
         Try
             If My.Computer.Network.IsAvailable = True Then
                 Dim wClient As New WebClient
-                Dim Result As String = System.Text.Encoding.ASCII.GetString(wClient.DownloadData("http://downloads.example/Savegame%20Manager/SGMfileversion.txt"))
+                Dim Result As String = System.Text.Encoding.ASCII.GetString(wClient.DownloadData("https://downloads.example/Savegame%20Manager/SGMfileversion.txt"))
                 'VERSION UPDATE
                 If Not Application.ProductVersion = Result Then
                     GroupBoxUpdater.Text = "New version (" + Result + ")"
@@ -257,9 +257,9 @@ Partial Public Class MainForm
                     Dim wStateTimer As Threading.Timer
                     wStateTimer = New Threading.Timer(wTimer, VariantType.Null, 0, 1)
                 End If
-                Dim Result2 As String = System.Text.Encoding.ASCII.GetString(wClient.DownloadData("http://downloads.example/Savegame%20Manager/SGMversion.txt"))
-                UpdateVersionName = Result2
-                Dim Result3 As String = System.Text.Encoding.ASCII.GetString(wClient.DownloadData("http://downloads.example/Savegame%20Manager/OnlineInfo.txt"))
+                Dim Result2 As String = System.Text.Encoding.ASCII.GetString(wClient.DownloadData("https://downloads.example/Savegame%20Manager/SGMversion.txt"))
+                UpdateVersionName = IO.Path.GetFileName(Result2) 'A file name only: the update stays beside the program.
+                Dim Result3 As String = System.Text.Encoding.ASCII.GetString(wClient.DownloadData("https://downloads.example/Savegame%20Manager/OnlineInfo.txt"))
                 DYNTEXT_OnlineInfo = Result3
                 LabelOnlineInfo.Text = Result3
             End If
@@ -278,7 +278,7 @@ Partial Public Class MainForm
         Dim client As New WebClient()
         AddHandler client.DownloadProgressChanged, AddressOf client_ProgressChanged
         AddHandler client.DownloadFileCompleted, AddressOf client_DownloadCompleted
-        client.DownloadFileAsync(New System.Uri("http://downloads.example/Savegame%20Manager/SGMnewver.exe"), Application.StartupPath + "\SGMnewver.exe")
+        client.DownloadFileAsync(New System.Uri("https://downloads.example/Savegame%20Manager/SGMnewver.exe"), Application.StartupPath + "\SGMnewver.exe")
     End Sub
     Private Sub client_ProgressChanged(ByVal sender As Object, ByVal e As DownloadProgressChangedEventArgs)
         Try
