@@ -291,6 +291,13 @@ Partial Public Class MainForm
         End Try
     End Sub
     Private Sub client_DownloadCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
+        If e.Error IsNot Nothing Then 'Nothing is installed from a failed download, and Download can be clicked again.
+            Console.WriteLine("ERROR : DOWNLOADCLIENT_COMPLETED" + vbNewLine + e.Error.Message + vbNewLine + Date.Now + vbNewLine + "------------------------------")
+            ProgressBarDownload.Visible = False
+            ButtonDownloadUpdate.Visible = True
+            MsgBox("ERROR : " & e.Error.Message)
+            Exit Sub
+        End If
         My.Computer.FileSystem.RenameFile(Application.StartupPath + "\SGMnewver.exe", UpdateVersionName)
         CreateShortcut()
         Me.Text = UpdateVersionName + " Downloaded!"

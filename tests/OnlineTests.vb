@@ -33,6 +33,19 @@ Public Class OnlineTests
         Dim Renamed As String = Path.Combine(Program.Folder, "Savegame Manager 2.5.exe")
         Dim Shortcut As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Desktop), "Savegame Manager.lnk")
         If File.Exists(Renamed) Then File.Delete(Renamed)
+        ' A failed download (the server lacks the file) is told, installs nothing and can be tried again.
+        Dim Update As String = Path.Combine(Program.Stubs, "web/Savegame Manager/SGMnewver.exe")
+        File.Move(Update, Update & ".away")
+        Try
+            Dim Told = Program.Answer("OK")
+            Program.UI(Sub() Form.ButtonDownloadUpdate.PerformClick())
+            Program.WaitFor(Function() Told.Count = 1)
+        Finally
+            File.Move(Update & ".away", Update)
+        End Try
+        Assert.False(File.Exists(Renamed))
+        Assert.False(File.Exists(Shortcut))
+        Assert.True(Form.ButtonDownloadUpdate.Visible)
         Program.UI(Sub() Form.ButtonDownloadUpdate.PerformClick())
         Program.WaitFor(Function() Form.GroupBoxUpdater.Location.Y = 500)
         Assert.Equal(File.ReadAllText(Path.Combine(Program.Stubs, "web/Savegame Manager/SGMnewver.exe")), File.ReadAllText(Renamed))
