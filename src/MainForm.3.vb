@@ -171,6 +171,7 @@ Partial Public Class MainForm
             Dim KeyValue As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
             Dim DeleteEntry As String = CType(KeyValue.GetValue("Savegame_Manager"), String)
             KeyValue.DeleteValue("Savegame_Manager")
+            KeyValue.Close()
         ElseIf (Not StateCheckboxStartWindows) Then
             StateCheckboxStartWindows = True
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", "Savegame_Manager", Application.ExecutablePath)
