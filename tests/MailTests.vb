@@ -12,7 +12,7 @@ Public Class MailTests
     End Function
 
     <Fact>
-    Public Sub ContactSend_MailsTheText_AndWithTheServerStoppedLeavesTheButton()
+    Public Sub ContactSend_MailsTheText_AndWithTheServerStoppedTellsItAndAllowsAnotherTry()
         Program.WaitFor(Function() Not Form.TimerCloseForm.Enabled)
         Program.UI(Sub() Form.ContactToolStripMenuItem.PerformClick())
         Program.WaitFor(Function() Form.Width = 1024 And Not Form.TimerOpenForm.Enabled)
