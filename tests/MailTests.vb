@@ -40,13 +40,10 @@ Public Class MailTests
 
         ' The send thread reaches the window's controls on their own thread.
         Dim Count As Integer = MailCount()
-        Control.CheckForIllegalCrossThreadCalls = True
-        Try
-            Program.UI(Sub() Form.ButtonSendMail.PerformClick())
-            Program.WaitFor(Function() Form.ButtonSendMail.Text = "Mail sent!")
-        Finally
-            Control.CheckForIllegalCrossThreadCalls = False
-        End Try
+        Program.CrossThreadChecked(Sub()
+                                       Program.UI(Sub() Form.ButtonSendMail.PerformClick())
+                                       Program.WaitFor(Function() Form.ButtonSendMail.Text = "Mail sent!")
+                                   End Sub)
         Assert.Equal(Count + 1, MailCount())
         Dim Mail As String = File.ReadAllText(Mails & "/" & (Count + 1) & ".eml")
         Assert.Contains("Subject: Report a bug - SGM:2.4" & vbCrLf, Mail)

@@ -66,16 +66,13 @@ Public Class OnlineTests
             Assert.DoesNotContain(Database.Item3, Program.Items(Form.ListBoxGames))
             Assert.Contains(Database.Item4, Form.RichTextBoxSupportedGames.Text)
         Next
-        Control.CheckForIllegalCrossThreadCalls = True
         Program.UI(Sub() Form.ComboBoxDatabaseSelection.SelectedIndex = 0)
         Assert.Equal(5, XDocument.Load(CStr(Program.Field("DatabaseLocation"))).Descendants("Game").Count())
         ' Twenty seconds on, the online info is shown again, set on the UI thread.
-        Try
-            Program.WaitFor(Function() Form.LabelOnlineInfo.Text = Form.DYNTEXT_OnlineInfo, 25)
-            Threading.Thread.Sleep(1000)
-        Finally
-            Control.CheckForIllegalCrossThreadCalls = False
-        End Try
+        Program.CrossThreadChecked(Sub()
+                                       Program.WaitFor(Function() Form.LabelOnlineInfo.Text = Form.DYNTEXT_OnlineInfo, 25)
+                                       Threading.Thread.Sleep(1000)
+                                   End Sub)
     End Sub
 
 End Class

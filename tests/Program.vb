@@ -62,6 +62,20 @@ Public Class Program
         Return CType(Form.Invoke(Func), T)
     End Function
 
+    ''' <summary>
+    ''' Runs Action with the cross-thread checks of Windows Forms on, as under a debugger, once the
+    ''' update check is done and the updater has stopped sliding (a worker thread moves it).
+    ''' </summary>
+    Public Shared Sub CrossThreadChecked(ByVal Action As Action)
+        WaitFor(Function() Form.DYNTEXT_OnlineInfo = "Info : Savegame Manager 2.5 is out !" And (Form.GroupBoxUpdater.Location.Y = 420 Or Not Form.ButtonDownloadUpdate.Visible))
+        Control.CheckForIllegalCrossThreadCalls = True
+        Try
+            Action()
+        Finally
+            Control.CheckForIllegalCrossThreadCalls = False
+        End Try
+    End Sub
+
     ''' <summary>Waits until Condition, read on the UI thread, holds.</summary>
     Public Shared Sub WaitFor(ByVal Condition As Func(Of Boolean), Optional ByVal Seconds As Integer = 20)
         Dim Limit As Date = Date.Now.AddSeconds(Seconds)
