@@ -15,7 +15,7 @@ Public Class FTPForm
         Try
             Dim Archive As New MemoryStream()
             Using Zip As New ZipFile()
-                Zip.AddDirectory(MainForm.TextBox0.Text & "\FTP\")
+                Zip.AddDirectory(MainForm.TextBoxStorageLocation.Text & "\FTP\")
                 Zip.Save(Archive)
             End Using
             Client().UploadData(ArchiveUri(), Archive.ToArray())
@@ -30,7 +30,7 @@ Public Class FTPForm
         Try
             Dim Archive As Byte() = Client().DownloadData(ArchiveUri())
             Using Zip As ZipFile = ZipFile.Read(New MemoryStream(Archive))
-                Zip.ExtractAll(MainForm.TextBox0.Text & "\FTP\", ExtractExistingFileAction.OverwriteSilently)
+                Zip.ExtractAll(MainForm.TextBoxStorageLocation.Text & "\FTP\", ExtractExistingFileAction.OverwriteSilently)
             End Using
             MsgBox("Download done.", vbOKOnly + vbInformation, "FTP")
         Catch ex As Exception
@@ -46,8 +46,8 @@ Public Class FTPForm
             MsgBox("ERROR : Please fill in the server, the user name and the password.")
             Return False
         End If
-        If Not Directory.Exists(MainForm.TextBox0.Text) Then
-            MsgBox("ERROR : The storage folder """ & MainForm.TextBox0.Text & """ does not exist." & vbNewLine & "Please choose it in Configure.")
+        If Not Directory.Exists(MainForm.TextBoxStorageLocation.Text) Then
+            MsgBox("ERROR : The storage folder """ & MainForm.TextBoxStorageLocation.Text & """ does not exist." & vbNewLine & "Please choose it in Configure.")
             Return False
         End If
         Return True

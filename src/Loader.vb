@@ -20,7 +20,7 @@ Public Class Loader
                 ' Manual, so that the saved place is not centred over again when the window shows.
                 MainForm.StartPosition = FormStartPosition.Manual
                 MainForm.Location = New Point(CInt(Prefs(0)), CInt(Prefs(1)))
-                MainForm.TextBox0.Text = Prefs(2)
+                MainForm.TextBoxStorageLocation.Text = Prefs(2)
                 MainForm.ComboBoxSelectionMode.SelectedItem = Prefs(3)
                 MainForm.StateCheckboxAutoGetlist = CBool(Prefs(5))
                 MainForm.StateCheckboxEnableWarnings = CBool(Prefs(6))

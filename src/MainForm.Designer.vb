@@ -100,7 +100,7 @@ Partial Class MainForm
         Me.RadioButtonSkinSpring = New System.Windows.Forms.RadioButton()
         Me.LabelSkin = New System.Windows.Forms.Label()
         Me.LabelStorageLocation = New System.Windows.Forms.Label()
-        Me.TextBox0 = New System.Windows.Forms.TextBox()
+        Me.TextBoxStorageLocation = New System.Windows.Forms.TextBox()
         Me.ButtonCloseConfig = New System.Windows.Forms.Button()
         Me.FolderBrowserDialog1 = New System.Windows.Forms.FolderBrowserDialog()
         Me.GroupBoxOther = New System.Windows.Forms.GroupBox()
@@ -1039,7 +1039,7 @@ Partial Class MainForm
         Me.GroupBoxConfigure.Controls.Add(Me.RadioButtonSkinSpring)
         Me.GroupBoxConfigure.Controls.Add(Me.LabelSkin)
         Me.GroupBoxConfigure.Controls.Add(Me.LabelStorageLocation)
-        Me.GroupBoxConfigure.Controls.Add(Me.TextBox0)
+        Me.GroupBoxConfigure.Controls.Add(Me.TextBoxStorageLocation)
         Me.GroupBoxConfigure.Controls.Add(Me.ButtonCloseConfig)
         Me.GroupBoxConfigure.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.GroupBoxConfigure.Location = New System.Drawing.Point(641, 0)
@@ -1284,18 +1284,18 @@ Partial Class MainForm
         Me.LabelStorageLocation.TabIndex = 3
         Me.LabelStorageLocation.Text = "Storage location :"
         '
-        'TextBox0
+        'TextBoxStorageLocation
         '
-        Me.TextBox0.BackColor = System.Drawing.Color.DimGray
-        Me.TextBox0.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TextBox0.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TextBox0.ForeColor = System.Drawing.Color.LawnGreen
-        Me.TextBox0.Location = New System.Drawing.Point(6, 37)
-        Me.TextBox0.Name = "TextBox0"
-        Me.TextBox0.ReadOnly = True
-        Me.TextBox0.Size = New System.Drawing.Size(356, 22)
-        Me.TextBox0.TabIndex = 1
-        Me.TextBox0.TabStop = False
+        Me.TextBoxStorageLocation.BackColor = System.Drawing.Color.DimGray
+        Me.TextBoxStorageLocation.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TextBoxStorageLocation.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBoxStorageLocation.ForeColor = System.Drawing.Color.LawnGreen
+        Me.TextBoxStorageLocation.Location = New System.Drawing.Point(6, 37)
+        Me.TextBoxStorageLocation.Name = "TextBoxStorageLocation"
+        Me.TextBoxStorageLocation.ReadOnly = True
+        Me.TextBoxStorageLocation.Size = New System.Drawing.Size(356, 22)
+        Me.TextBoxStorageLocation.TabIndex = 1
+        Me.TextBoxStorageLocation.TabStop = False
         '
         'ButtonCloseConfig
         '

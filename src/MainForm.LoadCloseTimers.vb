@@ -102,7 +102,7 @@ Partial Public Class MainForm
             Using outpath As StreamWriter = New StreamWriter(UserPrefsFile, False)
                 outpath.WriteLine(Me.Location.X.ToString)
                 outpath.WriteLine(Me.Location.Y.ToString)
-                outpath.WriteLine(Me.TextBox0.Text)
+                outpath.WriteLine(Me.TextBoxStorageLocation.Text)
                 ' If nothing is selected this throws. The Catch below then skips writing the
                 ' custom path and ignore list files as well.
                 outpath.WriteLine(Me.ComboBoxSelectionMode.SelectedItem.ToString)

@@ -117,11 +117,11 @@ Partial Public Class MainForm
     End Sub
 
     'SELECT STORAGE FOLDER------------------------------------------------------------------------------------------------------
-    Private Sub TextBox0_Click(sender As System.Object, e As System.EventArgs) Handles TextBox0.Click
+    Private Sub TextBoxStorageLocation_Click(sender As System.Object, e As System.EventArgs) Handles TextBoxStorageLocation.Click
         FolderBrowserDialog1.RootFolder = Environment.SpecialFolder.MyComputer
-        FolderBrowserDialog1.SelectedPath = TextBox0.Text
+        FolderBrowserDialog1.SelectedPath = TextBoxStorageLocation.Text
         If FolderBrowserDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-            TextBox0.Text = FolderBrowserDialog1.SelectedPath
+            TextBoxStorageLocation.Text = FolderBrowserDialog1.SelectedPath
         End If
     End Sub
 
@@ -209,7 +209,7 @@ Partial Public Class MainForm
         ListBoxIgnore.Enabled = False
         ButtonSave.Enabled = False
         ButtonRestore.Enabled = False
-        TextBox0.Enabled = False
+        TextBoxStorageLocation.Enabled = False
         TrackBarProgress.Visible = True
         PictureBoxProgressUpper.Visible = True
         PictureBoxProgressbarBack.Visible = True
@@ -222,7 +222,7 @@ Partial Public Class MainForm
         ListBoxIgnore.Enabled = True
         ButtonSave.Enabled = True
         ButtonRestore.Enabled = True
-        TextBox0.Enabled = True
+        TextBoxStorageLocation.Enabled = True
         TrackBarProgress.Visible = False
         TrackBarProgress.Value = 0
         TrackBarProgress.Maximum = 1
@@ -446,10 +446,10 @@ Partial Public Class MainForm
     Private Function Update_Path(ByVal path As String) As String
         'REPLACE %STORAGE% TO LOCAL or FTP or DROPBOX or SKYDRIVE
         If StorageMode = "LOCAL" Then
-            path = Replace(path, "%STORAGE%", TextBox0.Text + "\Games\")
+            path = Replace(path, "%STORAGE%", TextBoxStorageLocation.Text + "\Games\")
         Else
             If StorageMode = "FTP" Then
-                path = Replace(path, "%STORAGE%", TextBox0.Text + "\FTP\")
+                path = Replace(path, "%STORAGE%", TextBoxStorageLocation.Text + "\FTP\")
             Else
                 If StorageMode = "DROPBOX" Then
                     path = Replace(path, "%STORAGE%", DropboxSyncFolder + "\Savegame Manager\")

@@ -294,7 +294,7 @@ Partial Public Class MainForm
             For Each norraTo As String In ListBoxCustomPaths.Items
                 Dim CustomPath As String = norraTo.ToString
                 ' Custom path entries have the form source>name>...>ENABLED. The first part is the
-                ' local folder and the second is the folder name under TextBox0.Text &
+                ' local folder and the second is the folder name under TextBoxStorageLocation.Text &
                 ' "\Games\-Custom Paths\". Only entries whose last part is exactly ENABLED are
                 ' copied. For example, "C:\Saves\Foo>Foo>ENABLED" copies C:\Saves\Foo to
                 ' ...\Games\-Custom Paths\Foo.
@@ -304,7 +304,7 @@ Partial Public Class MainForm
                     ' completion check after the loop counts games and copied custom paths together.
                     If System.IO.Directory.Exists(norraToSplitted.First) Then
                         TrackBarProgress.Maximum += 1
-                        My.Computer.FileSystem.CopyDirectory(norraToSplitted.First, TextBox0.Text & "\Games\-Custom Paths\" & norraToSplitted.ToArray.GetValue(1).ToString, True)
+                        My.Computer.FileSystem.CopyDirectory(norraToSplitted.First, TextBoxStorageLocation.Text & "\Games\-Custom Paths\" & norraToSplitted.ToArray.GetValue(1).ToString, True)
                         TrackBarProgress.Value += 1
                     End If
                 End If
@@ -392,7 +392,7 @@ Partial Public Class MainForm
                         TrackBarProgress.Maximum += 1
                         ' Overwrite is True here too, so local files with the same name are
                         ' replaced by the stored copies.
-                        My.Computer.FileSystem.CopyDirectory(TextBox0.Text & "\Games\-Custom Paths\" & norraToSplitted.ToArray.GetValue(1).ToString, norraToSplitted.First, True)
+                        My.Computer.FileSystem.CopyDirectory(TextBoxStorageLocation.Text & "\Games\-Custom Paths\" & norraToSplitted.ToArray.GetValue(1).ToString, norraToSplitted.First, True)
                         TrackBarProgress.Value += 1
                     End If
                 End If

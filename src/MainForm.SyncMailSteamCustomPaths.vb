@@ -231,9 +231,9 @@ Partial Public Class MainForm
                 If ComboBoxSteamFromList.SelectedItem = "SGM Storage" Then
                     ComboBoxSteamID.Items.Clear()
                     ListBoxSteamCloud.Items.Clear()
-                    ' TextBox0.Text is the store root. Steam copies are kept under its "\Steam\"
+                    ' TextBoxStorageLocation.Text is the store root. Steam copies are kept under its "\Steam\"
                     ' subfolder, one folder per ID.
-                    Dim directoryList As String() = Directory.GetDirectories(TextBox0.Text & "\Steam\")
+                    Dim directoryList As String() = Directory.GetDirectories(TextBoxStorageLocation.Text & "\Steam\")
                     For Each dirPath As String In directoryList
                         ComboBoxSteamID.Items.Add(IO.Path.GetFileName(dirPath))
                     Next
@@ -268,7 +268,7 @@ Partial Public Class MainForm
                 End If
                 If ComboBoxSteamFromList.SelectedItem = "SGM Storage" Then
                     ListBoxSteamCloud.Items.Clear()
-                    Dim directoryList As String() = Directory.GetDirectories(TextBox0.Text & "\Steam\" & ComboBoxSteamID.SelectedItem.ToString)
+                    Dim directoryList As String() = Directory.GetDirectories(TextBoxStorageLocation.Text & "\Steam\" & ComboBoxSteamID.SelectedItem.ToString)
                     For Each dirPath As String In directoryList
                         ListBoxSteamCloud.Items.Add(IO.Path.GetFileName(dirPath))
                     Next
@@ -309,7 +309,7 @@ Partial Public Class MainForm
     Public Sub SteamSaveRestore()
         If SteamSaveMode = "SAVE" Then
             Try
-                Dim SteamSaveFolder As String = TextBox0.Text & "\Steam\"
+                Dim SteamSaveFolder As String = TextBoxStorageLocation.Text & "\Steam\"
                 ' CopyDirectory with overwrite merges the folders: files with the same name are
                 ' replaced, and files that exist only in the target are kept.
                 My.Computer.FileSystem.CopyDirectory(LabelSteamPath.Text & "\userdata\" & ComboBoxSteamID.Text, SteamSaveFolder & ComboBoxSteamID.Text, True)
@@ -320,7 +320,7 @@ Partial Public Class MainForm
         End If
         If SteamSaveMode = "RESTORE" Then
             Try
-                Dim SteamRestoreFolder As String = TextBox0.Text & "\Steam\"
+                Dim SteamRestoreFolder As String = TextBoxStorageLocation.Text & "\Steam\"
                 ' Restore writes straight into Steam's userdata folder for the chosen ID,
                 ' overwriting files with the same name.
                 My.Computer.FileSystem.CopyDirectory(SteamRestoreFolder & ComboBoxSteamID.Text, LabelSteamPath.Text & "\userdata\" & ComboBoxSteamID.Text, True)
@@ -349,7 +349,7 @@ Partial Public Class MainForm
         End If
         If SteamSaveMode = "RESTORE" Then
             Try
-                Process.Start(TextBox0.Text & "\Steam\" & ComboBoxSteamID.Text)
+                Process.Start(TextBoxStorageLocation.Text & "\Steam\" & ComboBoxSteamID.Text)
             Catch ex As Exception
                 Console.WriteLine("ERROR : STEAMOPENFOLDER" & vbNewLine & ex.Message & vbNewLine & Date.Now() & vbNewLine & "------------------------------")
             End Try

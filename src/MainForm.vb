@@ -186,7 +186,7 @@ Partial Public Class MainForm
     Friend WithEvents TimerCloseForm As System.Windows.Forms.Timer
     Friend WithEvents GroupBoxConfigure As System.Windows.Forms.GroupBox
     Friend WithEvents ButtonCloseConfig As System.Windows.Forms.Button
-    Friend WithEvents TextBox0 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxStorageLocation As System.Windows.Forms.TextBox
     Friend WithEvents LabelStorageLocation As System.Windows.Forms.Label
     Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
     Friend WithEvents GroupBoxOther As System.Windows.Forms.GroupBox

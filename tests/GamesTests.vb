@@ -201,7 +201,7 @@ Public Class GamesTests
         Program.WaitFor(Function() File.ReadAllText(Storage & "/Games/Example Quest/slot1.sav") = "overwritten")
 
         ' A storage place that cannot be written: the run fails and PlaySafe stops.
-        Program.UI(Sub() Form.TextBox0.Text = Storage & "/Games/Example Quest/slot1.sav")
+        Program.UI(Sub() Form.TextBoxStorageLocation.Text = Storage & "/Games/Example Quest/slot1.sav")
         Program.UI(Sub() Form.TimerPlaySafe.Interval = 100)
         Program.WaitFor(Function() CStr(Program.Field("PlaySafeState")) = "X")
         Assert.False(Form.TimerPlaySafe.Enabled)

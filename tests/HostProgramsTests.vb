@@ -36,14 +36,14 @@ Public Class HostProgramsTests
 
         ' A save that cannot be written (the storage is a file) is told.
         Program.UI(Sub()
-                       Form.TextBox0.Text = Storage & "/Steam/12345678/440/remote/cloud.sav"
+                       Form.TextBoxStorageLocation.Text = Storage & "/Steam/12345678/440/remote/cloud.sav"
                        Form.ComboBoxSteamFromList.SelectedItem = "Steam Cloud"
                        Form.ComboBoxSteamID.SelectedIndex = 0
                    End Sub)
         Dim Told = Program.Answer("OK")
         Program.Click(Form.ButtonSteamSaveRestore)
         Program.WaitFor(Function() Told.Count = 1)
-        Program.UI(Sub() Form.TextBox0.Text = Storage)
+        Program.UI(Sub() Form.TextBoxStorageLocation.Text = Storage)
     End Sub
 
     <Fact>

@@ -68,9 +68,9 @@ Public Class PanelsTests
     Public Sub Configure_StorageFolderFromTheFolderBrowser_AndTheSkins()
         Dim Chosen As String = Program.SaveFolder("Chosen storage")
         Dim Asked = Program.Answer("OK", Sub(Dialog) Form.FolderBrowserDialog1.SelectedPath = Chosen)
-        Program.Raise(Form.TextBox0, "OnClick")
+        Program.Raise(Form.TextBoxStorageLocation, "OnClick")
         Assert.Single(Asked)
-        Assert.Equal(Chosen, Form.TextBox0.Text)
+        Assert.Equal(Chosen, Form.TextBoxStorageLocation.Text)
 
         Program.SetOption(Form.PictureBoxCheckbox2, "StateCheckboxEnableWarnings", True)
         Try

@@ -155,7 +155,7 @@ Public Class Program
         Dim Storage As String = Path.Combine(Home, Name)
         If Directory.Exists(Storage) Then Directory.Delete(Storage, True)
         Directory.CreateDirectory(Storage)
-        UI(Sub() Form.TextBox0.Text = Storage)
+        UI(Sub() Form.TextBoxStorageLocation.Text = Storage)
         Return Storage
     End Function
 

@@ -41,7 +41,7 @@ Public Class StartTests
         Program.UI(Sub()
                        With Program.Form
                            .Location = New Point(40, 30)
-                           .TextBox0.Text = Storage
+                           .TextBoxStorageLocation.Text = Storage
                            .RadioButtonSkinWinter.Checked = True
                            .ListBoxCustomPaths.Items.Add("/tmp>Kept>ENABLED")
                            .ListBoxIgnore.Items.Add("Kept title")
@@ -56,7 +56,7 @@ Public Class StartTests
         Try
             With Program.Form
                 Assert.Equal(New Point(40, 30), Program.UI(Function() .Location))
-                Assert.Equal(Storage, .TextBox0.Text)
+                Assert.Equal(Storage, .TextBoxStorageLocation.Text)
                 Assert.Equal("Winter", .Skin)
                 Assert.True(.RadioButtonSkinWinter.Checked)
                 Assert.True(.StateCheckboxHideSteamGames)
