@@ -25,12 +25,12 @@ Partial Public Class MainForm
             ' children of the root.
             Dim XQueryGameTitle As IEnumerable(Of XElement) = From GameInfo In XMLDatabase.Descendants("Game") Select GameInfo
 
-            For Each handle As System.Xml.Linq.XElement In XQueryGameTitle
+            For Each Game As System.Xml.Linq.XElement In XQueryGameTitle
                 ' Each Game element's first child node is taken as its save folder entry and its
                 ' last child node as its storage entry. A comment or text node in either place
                 ' makes this cast throw, which lands in the catch below.
-                Dim XquerySave = CType(handle.FirstNode, System.Xml.Linq.XElement)
-                Dim XqueryStorage = CType(handle.LastNode, System.Xml.Linq.XElement)
+                Dim XquerySave = CType(Game.FirstNode, System.Xml.Linq.XElement)
+                Dim XqueryStorage = CType(Game.LastNode, System.Xml.Linq.XElement)
                 ' A folder path is Update_Path of the element's first attribute followed directly
                 ' by its last attribute, so attribute order in the database matters. Only games
                 ' whose storage folder exists are listed.
@@ -38,7 +38,7 @@ Partial Public Class MainForm
                     ' The displayed title is the value of the Game element's second attribute.
                     ' Every later handler finds a game by comparing this exact string with the
                     ' selected list items.
-                    ListBoxStorage.Items.Add(handle.Attribute(handle.FirstAttribute.NextAttribute.Name).Value)
+                    ListBoxStorage.Items.Add(Game.Attribute(Game.FirstAttribute.NextAttribute.Name).Value)
                 End If
             Next
         Catch ex As Exception
@@ -137,12 +137,12 @@ Partial Public Class MainForm
         XMLDatabase = XDocument.Load(DatabaseLocation)
         Dim XQueryGameTitle As IEnumerable(Of XElement) = From GameInfo In XMLDatabase.Descendants("Game") Select GameInfo
 
-        For Each handle As XElement In XQueryGameTitle
-            Dim XquerySave = CType(handle.FirstNode, XElement)
-            Dim XqueryStorage = CType(handle.LastNode, XElement)
+        For Each Game As XElement In XQueryGameTitle
+            Dim XquerySave = CType(Game.FirstNode, XElement)
+            Dim XqueryStorage = CType(Game.LastNode, XElement)
             ' Every Game element whose title is selected is opened, so duplicate titles open
             ' several folders.
-            If ListBoxGames.SelectedItems.Contains(handle.Attribute(handle.FirstAttribute.NextAttribute.Name).Value) Then
+            If ListBoxGames.SelectedItems.Contains(Game.Attribute(Game.FirstAttribute.NextAttribute.Name).Value) Then
                 If IO.Directory.Exists(Update_Path(XquerySave.FirstAttribute.Value) & XquerySave.LastAttribute.Value) = True Then
                     Process.Start(Update_Path(XquerySave.FirstAttribute.Value) & XquerySave.LastAttribute.Value)
                 End If
@@ -158,10 +158,10 @@ Partial Public Class MainForm
         XMLDatabase = XDocument.Load(DatabaseLocation)
         Dim XQueryGameTitle As IEnumerable(Of XElement) = From GameInfo In XMLDatabase.Descendants("Game") Select GameInfo
 
-        For Each handle As XElement In XQueryGameTitle
-            Dim XquerySave = CType(handle.FirstNode, XElement)
-            Dim XqueryStorage = CType(handle.LastNode, XElement)
-            If ListBoxStorage.SelectedItems.Contains(handle.Attribute(handle.FirstAttribute.NextAttribute.Name).Value) Then
+        For Each Game As XElement In XQueryGameTitle
+            Dim XquerySave = CType(Game.FirstNode, XElement)
+            Dim XqueryStorage = CType(Game.LastNode, XElement)
+            If ListBoxStorage.SelectedItems.Contains(Game.Attribute(Game.FirstAttribute.NextAttribute.Name).Value) Then
                 If IO.Directory.Exists(Update_Path(XqueryStorage.FirstAttribute.Value) & XqueryStorage.LastAttribute.Value) = True Then
                     Process.Start(Update_Path(XqueryStorage.FirstAttribute.Value) & XqueryStorage.LastAttribute.Value)
                 End If
@@ -202,10 +202,10 @@ Partial Public Class MainForm
             XMLDatabase = XDocument.Load(DatabaseLocation)
             Dim XQueryGameTitle As IEnumerable(Of XElement) = From GameInfo In XMLDatabase.Descendants("Game") Select GameInfo
 
-            For Each handle As XElement In XQueryGameTitle
-                Dim XquerySave = CType(handle.FirstNode, XElement)
-                Dim XqueryStorage = CType(handle.LastNode, XElement)
-                If ListBoxGames.SelectedItems.Contains(handle.Attribute(handle.FirstAttribute.NextAttribute.Name).Value) Then
+            For Each Game As XElement In XQueryGameTitle
+                Dim XquerySave = CType(Game.FirstNode, XElement)
+                Dim XqueryStorage = CType(Game.LastNode, XElement)
+                If ListBoxGames.SelectedItems.Contains(Game.Attribute(Game.FirstAttribute.NextAttribute.Name).Value) Then
                     ' The folder goes to the Recycle Bin and a dialog appears only on error. Any
                     ' exception ends the loop and skips the remaining games.
                     My.Computer.FileSystem.DeleteDirectory(Update_Path(XquerySave.FirstAttribute.Value) & XquerySave.LastAttribute.Value, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
@@ -251,10 +251,10 @@ Partial Public Class MainForm
             XMLDatabase = XDocument.Load(DatabaseLocation)
             Dim XQueryGameTitle As IEnumerable(Of XElement) = From GameInfo In XMLDatabase.Descendants("Game") Select GameInfo
 
-            For Each handle As XElement In XQueryGameTitle
-                Dim XquerySave = CType(handle.FirstNode, XElement)
-                Dim XqueryStorage = CType(handle.LastNode, XElement)
-                If ListBoxGames.SelectedItems.Contains(handle.Attribute(handle.FirstAttribute.NextAttribute.Name).Value) Then
+            For Each Game As XElement In XQueryGameTitle
+                Dim XquerySave = CType(Game.FirstNode, XElement)
+                Dim XqueryStorage = CType(Game.LastNode, XElement)
+                If ListBoxGames.SelectedItems.Contains(Game.Attribute(Game.FirstAttribute.NextAttribute.Name).Value) Then
                     If IO.Directory.Exists(Update_Path(XquerySave.FirstAttribute.Value) & XquerySave.LastAttribute.Value) = True Then
                         ' Overwrite is True, so files with the same name in storage are replaced.
                         ' Files that exist only in storage are left in place.
@@ -277,10 +277,10 @@ Partial Public Class MainForm
             XMLDatabaseEnd = XDocument.Load(DatabaseLocation)
             Dim XQueryGameTitleEnd As IEnumerable(Of XElement) = From GameInfo In XMLDatabaseEnd.Descendants("Game") Select GameInfo
 
-            For Each handle As XElement In XQueryGameTitleEnd
-                Dim XquerySave = CType(handle.FirstNode, XElement)
-                Dim XqueryStorage = CType(handle.LastNode, XElement)
-                If ListBoxGames.SelectedItems.Contains(handle.Attribute(handle.FirstAttribute.NextAttribute.Name).Value) Then
+            For Each Game As XElement In XQueryGameTitleEnd
+                Dim XquerySave = CType(Game.FirstNode, XElement)
+                Dim XqueryStorage = CType(Game.LastNode, XElement)
+                If ListBoxGames.SelectedItems.Contains(Game.Attribute(Game.FirstAttribute.NextAttribute.Name).Value) Then
                     If IO.Directory.Exists(Update_Path(XquerySave.FirstAttribute.Value) & XquerySave.LastAttribute.Value) = True Then
                         Dim myDirinfo As New IO.DirectoryInfo(Update_Path(XquerySave.FirstAttribute.Value) & XquerySave.LastAttribute.Value)
                         myDirinfo.Attributes = myDirinfo.Attributes And Not IO.FileAttributes.ReadOnly
@@ -291,20 +291,19 @@ Partial Public Class MainForm
         End Try
         'Backup custom Paths
         Try
-            For Each norraTo As String In ListBoxCustomPaths.Items
-                Dim CustomPath As String = norraTo.ToString
+            For Each CustomPath As String In ListBoxCustomPaths.Items
                 ' Custom path entries have the form source>name>...>ENABLED. The first part is the
                 ' local folder and the second is the folder name under TextBoxStorageLocation.Text &
                 ' "\Games\-Custom Paths\". Only entries whose last part is exactly ENABLED are
                 ' copied. For example, "C:\Saves\Foo>Foo>ENABLED" copies C:\Saves\Foo to
                 ' ...\Games\-Custom Paths\Foo.
-                Dim norraToSplitted As String() = CustomPath.Split(">")
-                If norraToSplitted.Last.ToString = "ENABLED" Then
+                Dim CustomPathParts As String() = CustomPath.Split(">")
+                If CustomPathParts.Last = "ENABLED" Then
                     ' Maximum grows only for enabled entries whose local folder exists, so the
                     ' completion check after the loop counts games and copied custom paths together.
-                    If System.IO.Directory.Exists(norraToSplitted.First) Then
+                    If System.IO.Directory.Exists(CustomPathParts.First) Then
                         TrackBarProgress.Maximum += 1
-                        My.Computer.FileSystem.CopyDirectory(norraToSplitted.First, TextBoxStorageLocation.Text & "\Games\-Custom Paths\" & norraToSplitted.ToArray.GetValue(1).ToString, True)
+                        My.Computer.FileSystem.CopyDirectory(CustomPathParts.First, TextBoxStorageLocation.Text & "\Games\-Custom Paths\" & CustomPathParts(1), True)
                         TrackBarProgress.Value += 1
                     End If
                 End If
@@ -344,10 +343,10 @@ Partial Public Class MainForm
             XMLDatabaseStart = XDocument.Load(DatabaseLocation)
             Dim XQueryGameTitleStart As IEnumerable(Of XElement) = From GameInfo In XMLDatabaseStart.Descendants("Game") Select GameInfo
 
-            For Each handle As XElement In XQueryGameTitleStart
-                Dim XquerySave = CType(handle.FirstNode, XElement)
-                Dim XqueryStorage = CType(handle.LastNode, XElement)
-                If ListBoxStorage.SelectedItems.Contains(handle.Attribute(handle.FirstAttribute.NextAttribute.Name).Value) Then
+            For Each Game As XElement In XQueryGameTitleStart
+                Dim XquerySave = CType(Game.FirstNode, XElement)
+                Dim XqueryStorage = CType(Game.LastNode, XElement)
+                If ListBoxStorage.SelectedItems.Contains(Game.Attribute(Game.FirstAttribute.NextAttribute.Name).Value) Then
                     If IO.Directory.Exists(Update_Path(XqueryStorage.FirstAttribute.Value) & XqueryStorage.LastAttribute.Value) = True Then
                         My.Computer.FileSystem.CopyDirectory(Update_Path(XqueryStorage.FirstAttribute.Value) & XqueryStorage.LastAttribute.Value, Update_Path(XquerySave.FirstAttribute.Value) & XquerySave.LastAttribute.Value, True)
                         TrackBarProgress.Value += 1
@@ -365,10 +364,10 @@ Partial Public Class MainForm
             XMLDatabaseEnd = XDocument.Load(DatabaseLocation)
             Dim XQueryGameTitleEnd As IEnumerable(Of XElement) = From GameInfo In XMLDatabaseEnd.Descendants("Game") Select GameInfo
 
-            For Each handle As XElement In XQueryGameTitleEnd
-                Dim XquerySave = CType(handle.FirstNode, XElement)
-                Dim XqueryStorage = CType(handle.LastNode, XElement)
-                If ListBoxStorage.SelectedItems.Contains(handle.Attribute(handle.FirstAttribute.NextAttribute.Name).Value) Then
+            For Each Game As XElement In XQueryGameTitleEnd
+                Dim XquerySave = CType(Game.FirstNode, XElement)
+                Dim XqueryStorage = CType(Game.LastNode, XElement)
+                If ListBoxStorage.SelectedItems.Contains(Game.Attribute(Game.FirstAttribute.NextAttribute.Name).Value) Then
                     If IO.Directory.Exists(Update_Path(XqueryStorage.FirstAttribute.Value) & XqueryStorage.LastAttribute.Value) = True Then
                         ' The read-only flag is cleared on the save folder, the restore target,
                         ' for each selected game whose storage copy exists.
@@ -382,17 +381,16 @@ Partial Public Class MainForm
 
         Try
 
-            For Each norraTo As String In ListBoxCustomPaths.Items
-                Dim CustomPath As String = norraTo.ToString
-                Dim norraToSplitted As String() = CustomPath.Split(">")
-                If norraToSplitted.Last.ToString = "ENABLED" Then
+            For Each CustomPath As String In ListBoxCustomPaths.Items
+                Dim CustomPathParts As String() = CustomPath.Split(">")
+                If CustomPathParts.Last = "ENABLED" Then
                     ' This only restores into custom folders that still exist locally. The copy
                     ' comes from the storage subfolder named by the second part of the entry.
-                    If System.IO.Directory.Exists(norraToSplitted.First) Then
+                    If System.IO.Directory.Exists(CustomPathParts.First) Then
                         TrackBarProgress.Maximum += 1
                         ' Overwrite is True here too, so local files with the same name are
                         ' replaced by the stored copies.
-                        My.Computer.FileSystem.CopyDirectory(TextBoxStorageLocation.Text & "\Games\-Custom Paths\" & norraToSplitted.ToArray.GetValue(1).ToString, norraToSplitted.First, True)
+                        My.Computer.FileSystem.CopyDirectory(TextBoxStorageLocation.Text & "\Games\-Custom Paths\" & CustomPathParts(1), CustomPathParts.First, True)
                         TrackBarProgress.Value += 1
                     End If
                 End If

@@ -35,11 +35,11 @@ Partial Public Class MainForm
     ''' </summary>
     Public Sub PlaySafe()
         Try
-            Dim xmldag As XDocument = XDocument.Load(DatabaseLocation)
-            Dim xmlgamecrypt As IEnumerable(Of XElement) = From items In xmldag.Descendants("Game") Select deze = items
-            For Each xmlgame As XElement In xmlgamecrypt
-                Dim xmlgamefirst As XElement = xmlgame.FirstNode 'regedit
-                Dim xmlgamelast As XElement = xmlgame.LastNode   'save
+            Dim xmldoc As XDocument = XDocument.Load(DatabaseLocation)
+            Dim xmlgames As IEnumerable(Of XElement) = From items In xmldoc.Descendants("Game") Select items
+            For Each xmlgame As XElement In xmlgames
+                Dim xmlgamefirst As XElement = xmlgame.FirstNode
+                Dim xmlgamelast As XElement = xmlgame.LastNode
                 ' Normal mode copies only games listed in ListBoxGames. The name is read from the
                 ' Game element's second attribute.
                 If StateCheckboxFullPlaySafe = False Then
@@ -87,11 +87,11 @@ Partial Public Class MainForm
             Console.WriteLine("ERROR : PLAYSAFE" & vbNewLine & ex.Message & vbNewLine & Date.Now() & vbNewLine & "------------------------------")
             ' Reloads the freshly extracted database and clears the read-only flag on each
             ' existing source folder. If this reload throws, the exception leaves PlaySafe.
-            Dim xmldag As XDocument = XDocument.Load(DatabaseLocation)
-            Dim xmlgamecrypt As IEnumerable(Of XElement) = From items In xmldag.Descendants("Game") Select deze = items
-            For Each xmlgame As XElement In xmlgamecrypt
-                Dim xmlgamefirst As XElement = xmlgame.FirstNode 'regedit
-                Dim xmlgamelast As XElement = xmlgame.LastNode   'save
+            Dim xmldoc As XDocument = XDocument.Load(DatabaseLocation)
+            Dim xmlgames As IEnumerable(Of XElement) = From items In xmldoc.Descendants("Game") Select items
+            For Each xmlgame As XElement In xmlgames
+                Dim xmlgamefirst As XElement = xmlgame.FirstNode
+                Dim xmlgamelast As XElement = xmlgame.LastNode
                 If Directory.Exists(Update_Path(xmlgamefirst.FirstAttribute.Value) & xmlgamefirst.LastAttribute.Value) Then
                     Dim DirInfo As New DirectoryInfo(Update_Path(xmlgamefirst.FirstAttribute.Value) & xmlgamefirst.LastAttribute.Value)
                     DirInfo.Attributes = DirInfo.Attributes And Not (IO.FileAttributes.ReadOnly)
@@ -121,11 +121,11 @@ Partial Public Class MainForm
         ' On Error Resume Next skips any failing statement, so one bad game entry or copy does not
         ' stop the rest.
         On Error Resume Next
-        Dim xmldag As XDocument = XDocument.Load(DatabaseLocation)
-        Dim xmlgamecrypt As IEnumerable(Of XElement) = From items In xmldag.Descendants("Game") Select deze = items
-        For Each xmlgame As XElement In xmlgamecrypt
-            Dim xmlgamefirst As XElement = xmlgame.FirstNode    'regedit
-            Dim xmlgamelast As XElement = xmlgame.LastNode      'save
+        Dim xmldoc As XDocument = XDocument.Load(DatabaseLocation)
+        Dim xmlgames As IEnumerable(Of XElement) = From items In xmldoc.Descendants("Game") Select items
+        For Each xmlgame As XElement In xmlgames
+            Dim xmlgamefirst As XElement = xmlgame.FirstNode
+            Dim xmlgamelast As XElement = xmlgame.LastNode
             If ListBoxGames.Items.Contains(xmlgame.Attribute(xmlgame.FirstAttribute.NextAttribute.Name).Value) Then
                 If Directory.Exists(Update_Path(xmlgamefirst.FirstAttribute.Value) & xmlgamefirst.LastAttribute.Value) Then
                     ' The target is the sync folder plus "\Savegame Manager\" plus the backup
@@ -147,11 +147,11 @@ Partial Public Class MainForm
     Public Sub SkyDrive()
         ' Same rules as Dropbox, but the target is under SkyDriveSyncFolder.
         On Error Resume Next
-        Dim xmldag As XDocument = XDocument.Load(DatabaseLocation)
-        Dim xmlgamecrypt As IEnumerable(Of XElement) = From items In xmldag.Descendants("Game") Select deze = items
-        For Each xmlgame As XElement In xmlgamecrypt
-            Dim xmlgamefirst As XElement = xmlgame.FirstNode 'regedit
-            Dim xmlgamelast As XElement = xmlgame.LastNode 'save
+        Dim xmldoc As XDocument = XDocument.Load(DatabaseLocation)
+        Dim xmlgames As IEnumerable(Of XElement) = From items In xmldoc.Descendants("Game") Select items
+        For Each xmlgame As XElement In xmlgames
+            Dim xmlgamefirst As XElement = xmlgame.FirstNode
+            Dim xmlgamelast As XElement = xmlgame.LastNode
             If ListBoxGames.Items.Contains(xmlgame.Attribute(xmlgame.FirstAttribute.NextAttribute.Name).Value) Then
                 If Directory.Exists(Update_Path(xmlgamefirst.FirstAttribute.Value) & xmlgamefirst.LastAttribute.Value) Then
                     My.Computer.FileSystem.CopyDirectory(
