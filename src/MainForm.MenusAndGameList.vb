@@ -311,11 +311,11 @@ Partial Public Class MainForm
 
 
     Sub ResetOnlineText() 'START FIRST THREAD
-        Dim MyThreads As New Thread(AddressOf ResetOnlineText2)
-        MyThreads.Start()
+        Dim ResetThread As New Thread(AddressOf ResetOnlineTextLater)
+        ResetThread.Start()
         Exit Sub
     End Sub
-    Sub ResetOnlineText2() 'FIRST THREAD SUBPROCES
+    Sub ResetOnlineTextLater() 'FIRST THREAD SUBPROCES
         Thread.Sleep(20000)
         'On the UI thread, which the label belongs to, unless the window has been closed meanwhile.
         If LabelOnlineInfo.IsHandleCreated Then LabelOnlineInfo.Invoke(New MethodInvoker(Sub() LabelOnlineInfo.Text = DYNTEXT_OnlineInfo))

@@ -338,7 +338,7 @@ Partial Public Class MainForm
 #End Region
 #Region " On Menu Clicks "
 #Region " Tray Menu "
-    Private Sub OnlineToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FTPToolStripMenuItem.Click
+    Private Sub FTPToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FTPToolStripMenuItem.Click
         FTPForm.Show()
     End Sub
 #End Region

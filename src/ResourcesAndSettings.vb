@@ -693,7 +693,7 @@ End Namespace
 ''' <summary>
 ''' Win32 console calls used to open and close the diagnostics console window.
 ''' </summary>
-Module Module1
+Module ConsoleWindow
 
     ''' <summary>
     ''' A process can own at most one console, and this returns False when one is already attached.
