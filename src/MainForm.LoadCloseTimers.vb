@@ -58,12 +58,10 @@ Partial Public Class MainForm
                     sr.Dispose()
                 End If
             End Try
-            Dim b64 As New ASCIIEncoding
-            Dim result As String
+            Dim Ascii As New ASCIIEncoding
             ' Only the second line is used; it holds the sync folder path as Base64-encoded ASCII.
             ' If the file has fewer than two lines, Lineb64 is Nothing and this throws.
-            result = b64.GetString(Convert.FromBase64String(Lineb64))
-            DropboxSyncFolder = result
+            DropboxSyncFolder = Ascii.GetString(Convert.FromBase64String(Lineb64))
         End If
 
         'SkyDrive Paths................................
@@ -80,10 +78,9 @@ Partial Public Class MainForm
         End Try
 
         Dim LoadFormPrefs As New Loader
-        Dim args() As Object = Nothing
         ' Loader_Load is not public, so it is called by name through reflection with no arguments.
         ' Renaming it still compiles but throws MissingMethodException here when the form loads.
-        LoadFormPrefs.GetType.InvokeMember("Loader_Load", Reflection.BindingFlags.InvokeMethod Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, LoadFormPrefs, args)
+        LoadFormPrefs.GetType.InvokeMember("Loader_Load", Reflection.BindingFlags.InvokeMethod Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, LoadFormPrefs, Nothing)
 
     End Sub
 
@@ -241,7 +238,7 @@ Partial Public Class MainForm
         PlayThread.Start()
         ' The first tick uses the interval set in the designer. Every later tick waits 300000 ms
         ' (5 minutes). Each tick starts a new thread, so a slow run can overlap the next one.
-        TimerPlaySafe.Interval = "300000"
+        TimerPlaySafe.Interval = 300000
 
     End Sub
 
@@ -250,7 +247,7 @@ Partial Public Class MainForm
         Dim DropboxThread As New Thread(AddressOf Dropbox)
         DropboxThread.Start()
         ' Same pattern as TimerPlaySafe: a new thread per tick, then every 5 minutes.
-        TimerDropbox.Interval = "300000"
+        TimerDropbox.Interval = 300000
 
     End Sub
 
@@ -259,7 +256,7 @@ Partial Public Class MainForm
         Dim SkyDriveThread As New Thread(AddressOf SkyDrive)
         SkyDriveThread.Start()
         ' Same pattern as TimerPlaySafe: a new thread per tick, then every 5 minutes.
-        TimerSkyDrive.Interval = "300000"
+        TimerSkyDrive.Interval = 300000
 
     End Sub
 

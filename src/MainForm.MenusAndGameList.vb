@@ -12,8 +12,7 @@ Partial Public Class MainForm
     'SKYDRIVE -------------------------------
     Private Sub SkyDriveToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SkyDriveToolStripMenuItem.Click
         If SkyDriveEnabled = False Then
-            Dim ISRUNNING As Boolean = IsProcessRunning("SkyDrive")
-            If ISRUNNING = True Then
+            If IsProcessRunning("SkyDrive") = True Then
                 SkyDriveEnabled = True
                 SkyDriveToolStripMenuItem.Image = My.Resources.Icon_SkyDrive_1
                 TimerSkyDrive.Enabled = True

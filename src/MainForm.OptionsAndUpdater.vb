@@ -84,7 +84,7 @@ Partial Public Class MainForm
         If StateCheckboxAutoGetlist = True Then
             StateCheckboxAutoGetlist = False
             PictureBoxCheckbox1.Image = My.Resources.checkbox_0
-        ElseIf (Not StateCheckboxAutoGetlist) Then
+        Else
             StateCheckboxAutoGetlist = True
             If Skin = "Spring" Then
                 PictureBoxCheckbox1.Image = My.Resources.checkbox_1
@@ -98,14 +98,13 @@ Partial Public Class MainForm
             If Skin = "Winter" Then
                 PictureBoxCheckbox1.Image = My.Resources.WINTER_checkbox_1
             End If
-        Else
         End If
     End Sub
     Private Sub PictureboxCheckbox2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBoxCheckbox2.Click
         If StateCheckboxEnableWarnings = True Then
             StateCheckboxEnableWarnings = False
             PictureBoxCheckbox2.Image = My.Resources.checkbox_0
-        ElseIf (Not StateCheckboxEnableWarnings) Then
+        Else
             StateCheckboxEnableWarnings = True
             If Skin = "Spring" Then
                 PictureBoxCheckbox2.Image = My.Resources.checkbox_1
@@ -119,14 +118,13 @@ Partial Public Class MainForm
             If Skin = "Winter" Then
                 PictureBoxCheckbox2.Image = My.Resources.WINTER_checkbox_1
             End If
-        Else
         End If
     End Sub
     Private Sub PictureboxCheckbox3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBoxCheckbox3.Click
         If StateCheckboxHideSteamGames = True Then
             StateCheckboxHideSteamGames = False
             PictureBoxCheckbox3.Image = My.Resources.checkbox_0
-        ElseIf (Not StateCheckboxHideSteamGames) Then
+        Else
             StateCheckboxHideSteamGames = True
             If Skin = "Spring" Then
                 PictureBoxCheckbox3.Image = My.Resources.checkbox_1
@@ -140,14 +138,13 @@ Partial Public Class MainForm
             If Skin = "Winter" Then
                 PictureBoxCheckbox3.Image = My.Resources.WINTER_checkbox_1
             End If
-        Else
         End If
     End Sub
     Private Sub PictureboxCheckbox4_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBoxCheckbox4.Click
         If StateCheckboxFullPlaySafe = True Then
             StateCheckboxFullPlaySafe = False
             PictureBoxCheckbox4.Image = My.Resources.checkbox_0
-        ElseIf (Not StateCheckboxFullPlaySafe) Then
+        Else
             StateCheckboxFullPlaySafe = True
             If Skin = "Spring" Then
                 PictureBoxCheckbox4.Image = My.Resources.checkbox_1
@@ -161,7 +158,6 @@ Partial Public Class MainForm
             If Skin = "Winter" Then
                 PictureBoxCheckbox4.Image = My.Resources.WINTER_checkbox_1
             End If
-        Else
         End If
     End Sub
     Private Sub PictureBoxCheckbox6_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBoxCheckbox6.Click
@@ -169,10 +165,9 @@ Partial Public Class MainForm
             StateCheckboxStartWindows = False
             PictureBoxCheckbox6.Image = My.Resources.checkbox_0
             Dim KeyValue As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
-            Dim DeleteEntry As String = CType(KeyValue.GetValue("Savegame_Manager"), String)
             KeyValue.DeleteValue("Savegame_Manager")
             KeyValue.Close()
-        ElseIf (Not StateCheckboxStartWindows) Then
+        Else
             StateCheckboxStartWindows = True
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", "Savegame_Manager", Application.ExecutablePath)
             If Skin = "Spring" Then
@@ -187,14 +182,13 @@ Partial Public Class MainForm
             If Skin = "Winter" Then
                 PictureBoxCheckbox6.Image = My.Resources.WINTER_checkbox_1
             End If
-        Else
         End If
     End Sub
     Private Sub PictureboxCheckbox7_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBoxCheckbox7.Click
         If StateCheckboxOpenMenu = True Then
             StateCheckboxOpenMenu = False
             PictureBoxCheckbox7.Image = My.Resources.checkbox_0
-        ElseIf (Not StateCheckboxOpenMenu) Then
+        Else
             StateCheckboxOpenMenu = True
             If Skin = "Spring" Then
                 PictureBoxCheckbox7.Image = My.Resources.checkbox_1
@@ -208,7 +202,6 @@ Partial Public Class MainForm
             If Skin = "Winter" Then
                 PictureBoxCheckbox7.Image = My.Resources.WINTER_checkbox_1
             End If
-        Else
         End If
     End Sub
     Private Sub PictureBoxMenu_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBoxMenu.Click
@@ -250,19 +243,16 @@ Partial Public Class MainForm
         Try
             If My.Computer.Network.IsAvailable = True Then
                 Dim wClient As New WebClient
-                Dim Result As String = System.Text.Encoding.ASCII.GetString(wClient.DownloadData("https://downloads.example/Savegame%20Manager/SGMfileversion.txt"))
+                Dim LatestVersion As String = System.Text.Encoding.ASCII.GetString(wClient.DownloadData("https://downloads.example/Savegame%20Manager/SGMfileversion.txt"))
                 'VERSION UPDATE
-                If Not Application.ProductVersion = Result Then
-                    GroupBoxUpdater.Text = "New version (" + Result + ")"
-                    Dim wTimer As New System.Threading.TimerCallback(AddressOf UpdateAvailable)
-                    Dim wStateTimer As Threading.Timer
-                    wStateTimer = New Threading.Timer(wTimer, VariantType.Null, 0, 1)
+                If Not Application.ProductVersion = LatestVersion Then
+                    GroupBoxUpdater.Text = "New version (" + LatestVersion + ")"
+                    Dim UpdaterTimer As New Threading.Timer(AddressOf UpdateAvailable, Nothing, 0, 1)
                 End If
-                Dim Result2 As String = System.Text.Encoding.ASCII.GetString(wClient.DownloadData("https://downloads.example/Savegame%20Manager/SGMversion.txt"))
-                UpdateVersionName = IO.Path.GetFileName(Result2) 'A file name only: the update stays beside the program.
-                Dim Result3 As String = System.Text.Encoding.ASCII.GetString(wClient.DownloadData("https://downloads.example/Savegame%20Manager/OnlineInfo.txt"))
-                DYNTEXT_OnlineInfo = Result3
-                LabelOnlineInfo.Text = Result3
+                Dim LatestFileName As String = System.Text.Encoding.ASCII.GetString(wClient.DownloadData("https://downloads.example/Savegame%20Manager/SGMversion.txt"))
+                UpdateVersionName = IO.Path.GetFileName(LatestFileName) 'A file name only: the update stays beside the program.
+                DYNTEXT_OnlineInfo = System.Text.Encoding.ASCII.GetString(wClient.DownloadData("https://downloads.example/Savegame%20Manager/OnlineInfo.txt"))
+                LabelOnlineInfo.Text = DYNTEXT_OnlineInfo
             End If
         Catch ex As Exception
             Console.WriteLine("ERROR : UPDATECHECKER" + vbNewLine + ex.Message + vbNewLine + Date.Now + vbNewLine + "------------------------------")
@@ -307,15 +297,13 @@ Partial Public Class MainForm
     End Sub
     Sub CreateShortcut()
         Dim shell As Object
-        Dim shell2 As Object
-        shell2 = CreateObject("WScript.Shell")
         shell = CreateObject("WScript.Shell")
-        Dim targetPath As Object
-        targetPath = Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
+        Dim DesktopFolder As String
+        DesktopFolder = Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
         Dim sc As Object
-        sc = shell.CreateShortcut(targetPath & "\Savegame Manager.lnk")
-        sc.TargetPath = shell2.ExpandEnvironmentStrings(Application.StartupPath + "\" + UpdateVersionName)
-        sc.WorkingDirectory = shell2.ExpandEnvironmentStrings(Application.StartupPath)
+        sc = shell.CreateShortcut(DesktopFolder & "\Savegame Manager.lnk")
+        sc.TargetPath = shell.ExpandEnvironmentStrings(Application.StartupPath + "\" + UpdateVersionName)
+        sc.WorkingDirectory = shell.ExpandEnvironmentStrings(Application.StartupPath)
         sc.WindowStyle = 4
         sc.Save()
     End Sub
@@ -351,7 +339,7 @@ Partial Public Class MainForm
         If PlaySafeState = "X" Or PlaySafeState = "1" Then
             PlaySafeState = "0"
             PlaySafeToolStripMenuItem.Image = My.Resources.Icon_PlaySafe_0
-            TimerPlaySafe.Interval = "30000"
+            TimerPlaySafe.Interval = 30000
             TimerPlaySafe.Enabled = False
         End If
     End Sub

@@ -45,7 +45,7 @@ Partial Public Class MainForm
             ' Any failure loading or reading the database calls ExtractDatabase. Titles added
             ' before the error stay in the list.
             ExtractDatabase()
-            Console.WriteLine("ERROR : GETSTORAGELIST" & vbCrLf & ex.Message & vbCrLf & CType(Date.Now, String) & vbCrLf & "------------------------------")
+            Console.WriteLine("ERROR : GETSTORAGELIST" & vbCrLf & ex.Message & vbCrLf & Date.Now & vbCrLf & "------------------------------")
         End Try
 
         'Remove Steam Game from list
@@ -214,7 +214,7 @@ Partial Public Class MainForm
             Next
         Catch ex As Exception
             ExtractDatabase()
-            Console.WriteLine("ERROR : LOCALREMOVE" & vbCrLf & ex.Message & vbCrLf & CType(Date.Now, String) & vbCrLf & "------------------------------")
+            Console.WriteLine("ERROR : LOCALREMOVE" & vbCrLf & ex.Message & vbCrLf & Date.Now & vbCrLf & "------------------------------")
         End Try
         ' Controls are re-enabled and the game list reloaded only when every selected game was
         ' counted.
@@ -234,7 +234,7 @@ Partial Public Class MainForm
         If StateCheckboxEnableWarnings = True Then
             ' The count shown includes every custom path entry, enabled or not, while only ENABLED
             ' entries are copied.
-            If MsgBox("WARNING : " & CType(Math.Abs(ListBoxGames.SelectedItems.Count + ListBoxCustomPaths.Items.Count), String) & " games will be saved (Counting " & ListBoxCustomPaths.Items.Count & " Custom paths)" & vbCrLf & "Continue ?", MsgBoxStyle.YesNo, "WARNING : STORAGE") = MsgBoxResult.Yes Then
+            If MsgBox("WARNING : " & (ListBoxGames.SelectedItems.Count + ListBoxCustomPaths.Items.Count) & " games will be saved (Counting " & ListBoxCustomPaths.Items.Count & " Custom paths)" & vbCrLf & "Continue ?", MsgBoxStyle.YesNo, "WARNING : STORAGE") = MsgBoxResult.Yes Then
                 Save()
             Else
                 EnableChanges()
@@ -269,7 +269,7 @@ Partial Public Class MainForm
         Catch ex As Exception
             ExtractDatabase()
             EnableChanges()
-            Console.WriteLine("ERROR : SAVE" & vbCrLf & ex.Message & vbCrLf & CType(Date.Now, String) & vbCrLf & "------------------------------")
+            Console.WriteLine("ERROR : SAVE" & vbCrLf & ex.Message & vbCrLf & Date.Now & vbCrLf & "------------------------------")
 
             ' On failure the database is reloaded and the read-only flag is cleared on each
             ' selected game's save folder itself. Files inside keep their attributes.
@@ -324,7 +324,7 @@ Partial Public Class MainForm
         TrackBarProgress.Value = 0
         TrackBarProgress.Maximum = ListBoxStorage.SelectedItems.Count
         If StateCheckboxEnableWarnings = True Then
-            If MsgBox("WARNING : " & CType(Math.Abs(ListBoxStorage.SelectedItems.Count + ListBoxCustomPaths.Items.Count), String) & " games will be restored (Counting " & ListBoxCustomPaths.Items.Count & " Custom paths)" & vbCrLf & "Continue ?", MsgBoxStyle.YesNo, "WARNING : RESTORE") = MsgBoxResult.Yes Then
+            If MsgBox("WARNING : " & (ListBoxStorage.SelectedItems.Count + ListBoxCustomPaths.Items.Count) & " games will be restored (Counting " & ListBoxCustomPaths.Items.Count & " Custom paths)" & vbCrLf & "Continue ?", MsgBoxStyle.YesNo, "WARNING : RESTORE") = MsgBoxResult.Yes Then
                 Restore()
             Else
                 EnableChanges()
@@ -358,7 +358,7 @@ Partial Public Class MainForm
             ExtractDatabase()
             EnableChanges()
 
-            Console.WriteLine("ERROR : RESTORE" & vbCrLf & ex.Message & vbCrLf & CType(Date.Now, String) & vbCrLf & "------------------------------")
+            Console.WriteLine("ERROR : RESTORE" & vbCrLf & ex.Message & vbCrLf & Date.Now & vbCrLf & "------------------------------")
 
             Dim XMLDatabaseEnd As XDocument
             XMLDatabaseEnd = XDocument.Load(DatabaseLocation)

@@ -183,7 +183,7 @@ Partial Public Class MainForm
             ' Example: a ComboBoxContact text of "Bug" gives a subject of "Bug - SGM:" followed by
             ' the product version.
             ' The controls belong to the UI thread, so they are read and written through Invoke.
-            MailMsg.Subject = CStr(Invoke(New Func(Of String)(Function() ComboBoxContact.Text))) & " - SGM:" & Application.ProductVersion.ToString
+            MailMsg.Subject = CStr(Invoke(New Func(Of String)(Function() ComboBoxContact.Text))) & " - SGM:" & Application.ProductVersion
             MailMsg.Body = CStr(Invoke(New Func(Of String)(Function() RichTextboxContact.Text)))
             Dim SMTP As New SmtpClient("auth.smtp.1and1.fr")
             SMTP.Port = 587
@@ -387,7 +387,7 @@ Partial Public Class MainForm
         If FolderBrowserDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' List item format is "folder>name>STATE". Example: "D:\Saves>MyGame>ENABLED", which
             ' Split(">") breaks into exactly three parts.
-            ListBoxCustomPaths.Items.Add(FolderBrowserDialog1.SelectedPath.ToString & ">" & TextBoxCustomPath.Text & ">ENABLED")
+            ListBoxCustomPaths.Items.Add(FolderBrowserDialog1.SelectedPath & ">" & TextBoxCustomPath.Text & ">ENABLED")
             TextBoxCustomPath.Text = ""
         End If
         LabelListCountCustomPaths.Text = ListBoxCustomPaths.Items.Count
@@ -408,17 +408,11 @@ Partial Public Class MainForm
         Dim selection As String = ListBoxCustomPaths.SelectedItem
 
         Dim modif() As String = selection.Split(">")
-        Dim modfirst As String = Nothing
-        Dim modsecond As String = Nothing
-        Dim modthird As String = Nothing
         ' Enabling only changes items marked DISABLED. The item is removed and re-added, so it
         ' moves to the end of the list.
-        If modif.Last.ToString = "DISABLED" Then
-            modfirst = modif.First
-            modsecond = modif.ToArray(1)
-            modthird = "ENABLED"
+        If modif.Last = "DISABLED" Then
             ListBoxCustomPaths.Items.Remove(ListBoxCustomPaths.SelectedItem)
-            ListBoxCustomPaths.Items.Add(modfirst & ">" & modsecond & ">" & modthird)
+            ListBoxCustomPaths.Items.Add(modif.First & ">" & modif(1) & ">ENABLED")
         End If
         ' All item buttons are disabled, so the user has to select again before the next action.
         ButtonCustomRequest.Enabled = False
@@ -430,17 +424,11 @@ Partial Public Class MainForm
         Dim selection As String = ListBoxCustomPaths.SelectedItem
 
         Dim modif() As String = selection.Split(">")
-        Dim modfirst As String = Nothing
-        Dim modsecond As String = Nothing
-        Dim modthird As String = Nothing
         ' Disabling only changes items marked ENABLED. The re-added item moves to the end of the
         ' list.
-        If modif.Last.ToString = "ENABLED" Then
-            modfirst = modif.First
-            modsecond = modif.ToArray(1)
-            modthird = "DISABLED"
+        If modif.Last = "ENABLED" Then
             ListBoxCustomPaths.Items.Remove(ListBoxCustomPaths.SelectedItem)
-            ListBoxCustomPaths.Items.Add(modfirst & ">" & modsecond & ">" & modthird)
+            ListBoxCustomPaths.Items.Add(modif.First & ">" & modif(1) & ">DISABLED")
         End If
         ButtonCustomRequest.Enabled = False
         ButtonCustomDisable.Enabled = False
@@ -454,7 +442,7 @@ Partial Public Class MainForm
             MailMsg.From = New MailAddress("contact@sender.example")
             MailMsg.To.Add("support@developer.example")
             ' The subject carries the product version and the Windows user name of the sender.
-            MailMsg.Subject = "Game request - SGM V" & Application.ProductVersion.ToString & " - " & Environment.UserName.ToString
+            MailMsg.Subject = "Game request - SGM V" & Application.ProductVersion & " - " & Environment.UserName
 
             For nb = 0 To ListBoxCustomPaths.Items.Count - 1
                 ' Every custom path, whether enabled or disabled, is appended to the contact box,
